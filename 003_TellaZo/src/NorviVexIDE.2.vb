@@ -1,14 +1,14 @@
 Imports MultiTabStrip
-Imports NorviVex_tools.BraledorProColorTable
+Imports StarlyCode_tools.StarlyProColorTable
 Imports StarLib.Formatting
 Imports PrivoTix
 Imports SettingsManager
-Imports BraledorIDEtools
-Imports BraledorIDEtools.Language
-Imports NorviVex_tools
+Imports StarlyIDEtoolsNS
+Imports StarlyIDEtoolsNS.Language
+Imports StarlyCode_tools
 Imports PrivoTix.Widgets
 
-Partial Public Class NorviVexIDE
+Partial Public Class StarlyCodeIDE
     Inherits Form
 
 #Region "Theme and Language"
@@ -32,7 +32,7 @@ Partial Public Class NorviVexIDE
 
         ' One renderer is built after the controls are recoloured and is shared by every strip
         ' below. Each call creates a new one and replaces the previous renderer on all of them.
-        Dim renderer As NorviVexProfessionalRenderer
+        Dim renderer As StarlyCodeProfessionalRenderer
 
         ' All recolouring steps share this one Try, so the first assignment that throws skips the
         ' rest of its branch. The tab theme, list view colours and renderers after End Try still
@@ -382,7 +382,7 @@ Partial Public Class NorviVexIDE
         UpdateListViewColors()
 
         ' Assign our custom renderer
-        renderer = New NorviVexProfessionalRenderer(colors, Settings.DarkTheme)
+        renderer = New StarlyCodeProfessionalRenderer(colors, Settings.DarkTheme)
 
         ' Apply to top menu
         MenuTop.Renderer = renderer
@@ -424,7 +424,7 @@ Partial Public Class NorviVexIDE
         BtnSettings.FlatAppearance.MouseOverBackColor = Color.Transparent
 
         ' LOGCAT - ACTIVITIES - PROPERTY GRID
-        Logcat.Language = BraledorIDEtoolsNS.Language.English
+        Logcat.Language = StarlyIDEtoolsNS.Language.English
     End Sub
 
 #End Region

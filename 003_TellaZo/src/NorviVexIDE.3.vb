@@ -3,7 +3,7 @@ Imports System.Text.RegularExpressions
 Imports MultiTabStrip
 Imports PrivoTix
 Imports PrivoTix.Manager.Project
-Partial Public Class NorviVexIDE
+Partial Public Class StarlyCodeIDE
     Inherits Form
 
     Private Sub SetTabsTheme()
@@ -15,10 +15,10 @@ Partial Public Class NorviVexIDE
                 lista.Add(tabstripitem)
             Next
             For Each tab As MTabStripItem In lista
-                ' TryCast yields Nothing when the first control is not a BraledorIDEtools, and an
+                ' TryCast yields Nothing when the first control is not a StarlyIDEtools, and an
                 ' empty Controls collection throws; either way the Catch below ends the loop, so
                 ' the remaining tabs keep their old colours.
-                Dim ideedor As BraledorIDEtoolsNS.BraledorIDEtools = TryCast(tab.Controls(0), BraledorIDEtoolsNS.BraledorIDEtools)
+                Dim ideedor As StarlyIDEtoolsNS.StarlyIDEtools = TryCast(tab.Controls(0), StarlyIDEtoolsNS.StarlyIDEtools)
                 ' Each colour is looked up by key and the current DarkTheme flag, so this method
                 ' has to run again after the theme setting changes.
                 ideedor.BackColor = Widgets.CustomColors.getIDEColor(SettingsManager.Settings.DarkTheme, "ide_backColor")

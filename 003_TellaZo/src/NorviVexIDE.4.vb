@@ -3,10 +3,10 @@ Imports PrivoTix.Manager
 Imports PrivoTix.Manager.Project
 Imports PrivoTix.Widgets
 Imports SettingsManager
-Imports BraledorIDEtoolsNS
+Imports StarlyIDEtoolsNS
 
 
-Partial Public Class NorviVexIDE
+Partial Public Class StarlyCodeIDE
     Inherits Form
 
 

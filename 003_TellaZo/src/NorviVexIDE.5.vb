@@ -2,29 +2,14 @@ Imports System.Globalization
 Imports System.IO
 Imports System.Reflection
 Imports System.Text.RegularExpressions
-Imports NorviVex_tools
+Imports StarlyCode_tools
 Imports PrivoTix
 Imports PrivoTix.Widgets
 
-Partial Public Class NorviVexIDE
+Partial Public Class StarlyCodeIDE
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents SplitContainer1 As System.Windows.Forms.SplitContainer
-    Friend WithEvents SplitContainer2 As System.Windows.Forms.SplitContainer
-    Friend WithEvents ContextNotify As System.Windows.Forms.ContextMenuStrip
-    Friend WithEvents ListActivities As System.Windows.Forms.ListView
-    Friend WithEvents PnlLongMenu As System.Windows.Forms.Panel
-    Friend WithEvents BtnShowExplorer As StarLib.StarFlatButton
-    Friend WithEvents BtnShowToolbox As StarLib.StarFlatButton
-    Friend WithEvents BtnSettings As StarLib.StarFlatButton
-    Friend WithEvents BtnNewProject As StarLib.StarFlatButton
-    Friend WithEvents BtnSave As StarLib.StarFlatButton
-    Friend WithEvents PnlActive As System.Windows.Forms.Panel
-    Friend WithEvents ApplyLayMenu1 As ToolStripMenuItem
-    Friend WithEvents ToolboxListView As ListView
-    Friend WithEvents AdvPanelText As Label
 
-    Private ButtonActive As Integer
     ''' <summary>
     ''' The settings are written before the culture switch. If the switch fails, the stored values
     ''' are already changed.

@@ -1,14 +1,12 @@
 Imports System.IO
 Imports PrivoTix
 Imports PrivoTix.Manager.Project
-Imports NorviVex_tools
-Imports BraledorIDEtoolsNS
+Imports StarlyCode_tools
+Imports StarlyIDEtoolsNS
 Imports MultiTabStrip
 
-Partial Public Class NorviVexIDE
+Partial Public Class StarlyCodeIDE
     Inherits System.Windows.Forms.Form
-
-    Public Property CurrentTB As BraledorIDEtoolsNS.BraledorIDEtools
 
     ''' <summary>
     ''' Handles both the tree double-click and the context-menu Open item. A node opens only
@@ -209,10 +207,6 @@ Partial Public Class NorviVexIDE
         End If
         ExplorerTreeView.SelectedNode.Remove()
     End Sub
-
-    Dim OldLabel As String
-    Dim NewLabel As String
-    Dim isJustCreated As Boolean
 
     Private Sub ExplorerTreeView_AfterLabelEdit(sender As Object, e As NodeLabelEditEventArgs) Handles ExplorerTreeView.AfterLabelEdit
 

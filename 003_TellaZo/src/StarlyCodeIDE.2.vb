@@ -23,6 +23,10 @@ Partial Public Class StarlyCodeIDE
     Private errorStyle As New TextStyle(Brushes.Red, Nothing, FontStyle.Regular)
     Private successStyle As New TextStyle(Brushes.Green, Nothing, FontStyle.Regular)
 
+    ''' <summary>
+    ''' Private, unlike the other fields, so only code in this class's own partial files can use
+    ''' this image list.
+    ''' </summary>
     Private WithEvents IntSenseIMGList As ImageList
 
 #End Region

@@ -38,6 +38,10 @@ Partial Public Class StarlyCodeIDE
     Friend WithEvents ProjectMenu1 As ToolStripMenuItem
     Friend WithEvents ExportProjectDialog As FolderBrowserDialog
     Friend WithEvents AddResxDialog As OpenFileDialog
+    ''' <summary>
+    ''' The edit context items have their own fields, so their Handles bindings are separate from
+    ''' the Edit menu's.
+    ''' </summary>
     Friend WithEvents ContextEdit As ContextMenuStrip
     Friend WithEvents UndoCtxEdit As ToolStripMenuItem
     Friend WithEvents ToolStripSeparator19 As ToolStripSeparator

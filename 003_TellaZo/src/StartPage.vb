@@ -2,7 +2,7 @@ Imports System.ComponentModel
 Imports PrivoTix
 Imports SettingsManager
 Imports PrivoTix.Manager.Project
-Imports NorviVex_tools.BraledorProColorTable
+Imports StarlyCode_tools.StarlyProColorTable
 Imports StarLib
 
 Public Class StartPage
@@ -142,7 +142,7 @@ Public Class StartPage
             Dim path As String = System.IO.Path.GetDirectoryName(sPath)
 
             'Cerca la soluzione
-            Services.SearchSolution(sPath, NorviVexIDE.ExplorerTreeView)
+            Services.SearchSolution(sPath, StarlyCodeIDE.ExplorerTreeView)
 
             'Imposta il percorso del progetto
             ProjectPaths.Paths.SetPath(path, False)
@@ -153,10 +153,10 @@ Public Class StartPage
                 'Se vero, carica progetto
                 Settings.UpdateRecentProjects(sPath)
                 LoadRecentProjects()
-                NorviVexIDE.StatusBtStrip1.Text = "Ready"
-                NorviVexIDE.SetTitle(ProjectPaths.Paths.FileName + " - NorviVex Studio")
-                NorviVexIDE.Visible = True
-                NorviVexIDE.SetEditorLang()
+                StarlyCodeIDE.StatusBtStrip1.Text = "Ready"
+                StarlyCodeIDE.SetTitle(ProjectPaths.Paths.FileName + " - NorviVex Studio")
+                StarlyCodeIDE.Visible = True
+                StarlyCodeIDE.SetEditorLang()
                 Me.Close()
             Else
 
