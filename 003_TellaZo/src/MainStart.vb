@@ -62,7 +62,7 @@ Public Class MainStart
             ' The timer stays off so no tick can open a project after the form closes.
             Timer1.Enabled = False
             MsgBox(My.Resources.AppResources.main_errordll, MsgBoxStyle.Critical, My.Resources.AppResources.app_name)
-            Dim _bsic As New ProcessStartInfo With {.FileName = My.Resources.AppResources.link_starlycode, .UseShellExecute = True}
+            Dim _bsic As New ProcessStartInfo With {.FileName = My.Resources.AppResources.link_norvivex, .UseShellExecute = True}
             Process.Start(_bsic)
             Me.Close()
         Else
@@ -75,7 +75,7 @@ Public Class MainStart
             ' A failed association is only reported, and start-up carries on.
             FileAssociations.SetAssociation(".scsln", "TellaZo", "StarlyCode Solution", Application.ExecutablePath)
         Catch ex As Exception
-            MsgBox(ex.Message & Environment.NewLine & My.Resources.AppResources.notice_reinstall_starlycode, MsgBoxStyle.Critical, My.Resources.AppResources.app_name)
+            MsgBox(ex.Message & Environment.NewLine & My.Resources.AppResources.notice_reinstall_norvivex, MsgBoxStyle.Critical, My.Resources.AppResources.app_name)
         End Try
 
         If Not Directory.Exists(appDataPath) Then

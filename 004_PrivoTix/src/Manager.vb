@@ -1,6 +1,6 @@
-Imports PrivoTix.My.Resources
-Imports BraledorIDEtoolsNS.Language
-Imports BraledorCode_tools
+Imports PrivoTix.My.Resources.AppResources
+Imports StarlyIDEtoolsNS.Language
+Imports StarlyCode_tools
 Imports dig = System.IO.Directory
 Imports drw = System.Drawing
 Imports grx = System.Text.RegularExpressions
@@ -11,7 +11,7 @@ Imports sst = System.StringSplitOptions
 Imports ste = System.StringComparison
 Imports stm = System.IO.StreamWriter
 Imports stn = System.IO.StreamReader
-Imports sty = BraledorIDEtoolsNS.Language
+Imports sty = StarlyIDEtoolsNS.Language
 Imports stu = System.IO.StreamWriter
 Imports syt = System.Text
 Imports txt = System.Text
@@ -24,7 +24,7 @@ Public Class Manager
             ''' gives False. Unlike IsValidFileName, this refuses &amp;, # and %, and allows ', [
             ''' and ].
             ''' </summary>
-            Public Shared Function IsValidName(ByVal text As String, ByVal checkLenght As Boolean, ByVal checkFullName As Boolean, ByVal fullName As String) As Boolean
+            Public Shared Function IsValidName(ByVal text As String, Optional ByVal checkLenght As Boolean = True, Optional ByVal checkFullName As Boolean = False, Optional ByVal fullName As String = Nothing) As Boolean
                 Dim invalidChars As String = "/?:&\*""<>|#%"
                 Dim invalidNames As String() = {"aux", "com1", "com2", "com3", "com4", "com5", "com6", "com7", "com8", "com9", "con", "lpt1", "lpt2", "lpt3", "lpt4", "lpt5", "lpt6", "lpt7", "lpt8", "lpt9", "nul", "prn"}
                 Try
@@ -285,14 +285,14 @@ Public Class Manager
 
 #End Region
 
-            Public Shared Sub SetActivitiesList(ByVal code As String, ByVal lang As BraledorIDEtoolsNS.Language)
+            Public Shared Sub SetActivitiesList(ByVal code As String, ByVal lang As StarlyIDEtoolsNS.Language)
                 Dim activitiesPattern As String = String.Empty
                 Select Case lang
                     Case HTML, HTA
                         activitiesPattern = "<!--((?i)add|change|delete|hack|improve|undone|todo):(.+?)-->"
                     Case CSS
                         activitiesPattern = "\/\*((?i)add|change|delete|hack|improve|undone|todo):(.+?)\*\/"
-                    Case JAVASCRIPT, SCRES, VB
+                    Case JS, SCRES, VB
                         activitiesPattern = "\/\/((?i)add|change|delete|hack|improve|undone|todo):(.+)"
                     Case PHP, XML
                         activitiesPattern = "#((?i)add|change|delete|hack|improve|undone|todo):(.+)"
@@ -313,7 +313,7 @@ Public Class Manager
                     Case CSS
                         item = item.Substring(2)
                         item = item.Substring(0, item.Length - 2)
-                    Case JAVASCRIPT, SCRES, VB
+                    Case JS, SCRES, VB
                         item = item.Substring(2)
                     Case PHP, XML, VBS
                         item = item.Substring(1)
@@ -926,8 +926,8 @@ Public Class Manager
     End Class
 
     Public Class Software
-        Private Shared ReadOnly externalDlls() As String = {"MultiTabStrip.dll", "SettingsManager.dll", "StarLib.dll", "BraledorCode Studio.dll", "BraledorCode_tools.dll",
-            "PrivoTix.dll", "BraledorIDEtools.dll", "HtmlAgilityPack.dll", "NUglify.dll"}
+        Private Shared ReadOnly externalDlls() As String = {"MultiTabStrip.dll", "SettingsManager.dll", "StarLib.dll", "TellaZo.exe", "StarlyCode_tools.dll",
+            "PrivoTix.dll", "StarlyIDEtools.dll", "HtmlAgilityPack.dll", "NUglify.dll"}
         ''' <summary>
         ''' Only checks that each listed file exists directly in appPath. The check stops at the
         ''' first missing file.

@@ -23,8 +23,6 @@ Public Class StarlyProColorTable
         Public Overrides ReadOnly Property ToolStripGradientBegin As Color = back
         Public Overrides ReadOnly Property ToolStripGradientMiddle As Color = back
         Public Overrides ReadOnly Property ToolStripGradientEnd As Color = back
-        Public Overrides ReadOnly Property StatusStripGradientBegin As Color = back
-        Public Overrides ReadOnly Property StatusStripGradientEnd As Color = back
         Public Overrides ReadOnly Property ToolStripBorder As Color = back
         Public Overrides ReadOnly Property ToolStripDropDownBackground As Color = drop
         Public Overrides ReadOnly Property ImageMarginGradientBegin As Color = drop
@@ -36,9 +34,7 @@ Public Class StarlyProColorTable
         Public Overrides ReadOnly Property MenuItemSelectedGradientBegin As Color = hover
         Public Overrides ReadOnly Property MenuItemSelectedGradientEnd As Color = hover
         Public Overrides ReadOnly Property MenuItemPressedGradientBegin As Color = drop
-        Public Overrides ReadOnly Property MenuItemPressedGradientMiddle As Color = drop
         Public Overrides ReadOnly Property MenuItemPressedGradientEnd As Color = drop
-        Public Overrides ReadOnly Property ButtonSelectedHighlight As Color = hover
         Public Overrides ReadOnly Property ButtonSelectedGradientBegin As Color = hover
         Public Overrides ReadOnly Property ButtonSelectedGradientMiddle As Color = hover
         Public Overrides ReadOnly Property ButtonSelectedGradientEnd As Color = hover
@@ -61,8 +57,6 @@ Public Class StarlyProColorTable
         Public Overrides ReadOnly Property ToolStripGradientBegin As Color = back
         Public Overrides ReadOnly Property ToolStripGradientMiddle As Color = back
         Public Overrides ReadOnly Property ToolStripGradientEnd As Color = back
-        Public Overrides ReadOnly Property StatusStripGradientBegin As Color = back
-        Public Overrides ReadOnly Property StatusStripGradientEnd As Color = back
         Public Overrides ReadOnly Property ToolStripBorder As Color = back
         Public Overrides ReadOnly Property ToolStripDropDownBackground As Color = drop
         Public Overrides ReadOnly Property ImageMarginGradientBegin As Color = drop
@@ -74,9 +68,7 @@ Public Class StarlyProColorTable
         Public Overrides ReadOnly Property MenuItemSelectedGradientBegin As Color = hover
         Public Overrides ReadOnly Property MenuItemSelectedGradientEnd As Color = hover
         Public Overrides ReadOnly Property MenuItemPressedGradientBegin As Color = drop
-        Public Overrides ReadOnly Property MenuItemPressedGradientMiddle As Color = drop
         Public Overrides ReadOnly Property MenuItemPressedGradientEnd As Color = drop
-        Public Overrides ReadOnly Property ButtonSelectedHighlight As Color = hover
         Public Overrides ReadOnly Property ButtonSelectedGradientBegin As Color = hover
         Public Overrides ReadOnly Property ButtonSelectedGradientMiddle As Color = hover
         Public Overrides ReadOnly Property ButtonSelectedGradientEnd As Color = hover
