@@ -61,14 +61,14 @@ Public Class About
     ''' </summary>
     Private Sub LblLink_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LblLink.LinkClicked
         ' Apriamo il link usando il browser predefinito
-        Diagnostics.Process.Start(New ProcessStartInfo() With {
+        ShellStart.Start(New ProcessStartInfo() With {
                                                                 .FileName = LblLink.Text,
                                                                 .UseShellExecute = True
                     })
     End Sub
 
     Private Sub LblLicense_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LblLicense.LinkClicked
-        Diagnostics.Process.Start(New ProcessStartInfo() With {
+        ShellStart.Start(New ProcessStartInfo() With {
                                                                 .FileName = My.Resources.AppResources.link_license,
                                                                 .UseShellExecute = True
                         })

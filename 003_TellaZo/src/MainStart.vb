@@ -63,7 +63,7 @@ Public Class MainStart
             Timer1.Enabled = False
             MsgBox(My.Resources.AppResources.main_errordll, MsgBoxStyle.Critical, My.Resources.AppResources.app_name)
             Dim _bsic As New ProcessStartInfo With {.FileName = My.Resources.AppResources.link_norvivex, .UseShellExecute = True}
-            Process.Start(_bsic)
+            ShellStart.Start(_bsic)
             Me.Close()
         Else
             Timer1.Enabled = True

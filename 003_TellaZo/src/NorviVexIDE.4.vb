@@ -72,6 +72,26 @@ Partial Public Class StarlyCodeIDE
     End Function
 
     Private Sub NewSVGMenu1_Click(sender As Object, e As EventArgs) Handles NewSVGCtxExplorer.Click, NewSVGMenu1.Click
+        ' As addTempFile, but the new empty file is File1.svg (or the first free number), beside
+        ' the selected node or in the project's root when nothing is selected.
+        Try
+            Dim node As TreeNode = If(ExplorerTreeView.SelectedNode, ExplorerTreeView.Nodes(0))
+            Dim rootDir As String = node.FullPath
+            If Path.HasExtension(rootDir) Then
+                rootDir = Path.GetDirectoryName(rootDir)
+                node = node.Parent
+            End If
+
+            Dim fileDir = Path.Combine(ProjectPaths.Paths.Directory, rootDir)
+            Dim fileName = CheckFileName("File", ".svg", fileDir, 1)
+            File.WriteAllText(Path.Combine(fileDir, fileName), String.Empty)
+            ExplorerTreeView.SelectedNode = node.Nodes.Add(fileName)
+            Project.Services.AddNewFileToSolution(rootDir, fileName)
+
+            SetFileRenaming(True)
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, My.Resources.AppResources.app_name)
+        End Try
     End Sub
 
     Private Sub OpenProjectMenu1_Click(sender As Object, e As EventArgs) Handles OpenProjectMenu1.Click
@@ -492,7 +512,7 @@ Partial Public Class StarlyCodeIDE
 
         ' UseShellExecute must be True for a folder path to open through the Windows shell.
         ' Process.Start on .NET 6 defaults it to False.
-        Diagnostics.Process.Start(New ProcessStartInfo() With {
+        ShellStart.Start(New ProcessStartInfo() With {
             .FileName = folderPath,
             .UseShellExecute = True
         })
@@ -604,7 +624,7 @@ Partial Public Class StarlyCodeIDE
                         ' directory before index.php is opened.
                         PrivoTix.Widgets.ManageWebServer.CheckAndCreateFiles(targetDir, sourceDir)
 
-                        Diagnostics.Process.Start(New ProcessStartInfo() With {
+                        ShellStart.Start(New ProcessStartInfo() With {
                             .FileName = url,
                             .UseShellExecute = True
                         })
@@ -682,7 +702,7 @@ Partial Public Class StarlyCodeIDE
     End Sub
 
     Private Sub Run(PathToRun As String)
-        Diagnostics.Process.Start(New ProcessStartInfo() With {
+        ShellStart.Start(New ProcessStartInfo() With {
             .FileName = PathToRun,
             .UseShellExecute = True
         })

@@ -150,22 +150,22 @@ Partial Public Class StarlyCodeIDE
         ' UseShellExecute must be True on .NET 6 to open a link in the default handler. Without
         ' it, Process.Start tries to run the string as an executable.
         Dim psi As New ProcessStartInfo With {.FileName = My.Resources.AppResources.link_norvivex, .UseShellExecute = True}
-        Process.Start(psi)
+        ShellStart.Start(psi)
     End Sub
 
     Private Sub PrivacyMenu1_Click(sender As Object, e As EventArgs) Handles PrivacyMenu1.Click
         Dim psi As New ProcessStartInfo With {.FileName = My.Resources.AppResources.link_privacy, .UseShellExecute = True}
-        Process.Start(psi)
+        ShellStart.Start(psi)
     End Sub
 
     Private Sub SampleProjectsMenu1_Click(sender As Object, e As EventArgs) Handles SampleProjectsMenu1.Click
         Dim psi As New ProcessStartInfo With {.FileName = My.Resources.AppResources.link_sample_projects, .UseShellExecute = True}
-        Process.Start(psi)
+        ShellStart.Start(psi)
     End Sub
 
     Private Sub ContributeMenu1_Click(sender As Object, e As EventArgs) Handles ContributeMenu1.Click
         Dim psi As New ProcessStartInfo With {.FileName = My.Resources.AppResources.link_paypal, .UseShellExecute = True}
-        Process.Start(psi)
+        ShellStart.Start(psi)
     End Sub
 
     Private Sub InfoMenu1_Click(sender As Object, e As EventArgs) Handles InfoMenu1.Click

@@ -127,7 +127,7 @@ Partial Public Class StarlyCodeIDE
                                     ' True so a data file opens in its associated application
                                     ' instead of being started as an executable.
                                     p.UseShellExecute = True
-                                    Process.Start(p)
+                                    ShellStart.Start(p)
                                 End If
                         End Select
                     End If

@@ -175,7 +175,7 @@ Partial Public Class StarlyCodeIDE
             ' With shell execution, the export folder opens in the shell's file browser instead of
             ' being run as a program.
             startInfo.UseShellExecute = True
-            Process.Start(startInfo)
+            ShellStart.Start(startInfo)
         End If
     End Sub
 
