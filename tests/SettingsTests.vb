@@ -4,20 +4,6 @@ Imports Xunit
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
-''' <summary>
-''' Points the application-data folder (XDG_CONFIG_HOME under Mono) at a new temporary folder, so
-''' the settings file of each test starts from the shipped template.
-''' </summary>
-Public Module TestEnv
-    Public Function NewSettings() As String
-        Dim dir As String = Path.Combine(Path.GetTempPath(), "scs-test-" & Guid.NewGuid().ToString("N"))
-        Directory.CreateDirectory(dir)
-        Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", dir)
-        Settings.CheckAndCreateSettingsFile(False, "1.0.0", "1.1")
-        Return dir
-    End Function
-End Module
-
 Public Class SettingsTests
     <Fact>
     Public Sub CreatesFileFromTemplateAndReadsValues()

@@ -96,6 +96,8 @@ Partial Public Class StarlyCodeIDE
                     DocumentMap1.Visible = True
                 End If
 
+                ' The current sheet follows the selected tab.
+                If Project.ProjectPaths.CurrentSheet.FullPath <> TabControl1.SelectedItem.Tag Then Project.ProjectPaths.CurrentSheet.SetCurrentSheet(TabControl1.SelectedItem.Tag)
                 CheckCodeValidatorIsEnabled()
                 UpdateActivities()
 

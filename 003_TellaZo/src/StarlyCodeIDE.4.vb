@@ -116,17 +116,14 @@ Partial Public Class StarlyCodeIDE
     End Sub
 
     ''' <summary>
-    ''' Closes every tab as its × does, stopping at the first Cancel. While the IDE closes,
-    ''' OnFormClosing has already asked, and the tab entries stay in the solution so the tabs
-    ''' reopen with the project.
+    ''' Closes every tab, asking about each unsaved one and stopping at the first Cancel (while
+    ''' the IDE closes, OnFormClosing has already asked). The tab entries stay in the solution,
+    ''' so LoadResources reopens them with the project.
     ''' </summary>
     Public Sub CloseAllTabs()
         For i As Integer = TabControl1.Items.Count - 1 To 0 Step -1
             Dim item As MTabStripItem = TabControl1.Items(i)
-            If Not isIDEClosing Then
-                If Not AskSaveTab(item) Then Exit Sub
-                Services.DeleteOpenedTabReferenceFromSolution(GetTreePath(item.Tag.ToString()), True)
-            End If
+            If Not isIDEClosing AndAlso Not AskSaveTab(item) Then Exit Sub
             RemoveTabItem(item)
         Next
     End Sub

@@ -1,0 +1,60 @@
+Imports System.IO
+Imports System.Reflection
+Imports SettingsManager
+Imports TellaZo
+
+''' <summary>
+''' Shared steps of the tests: a fresh application-data folder (XDG_CONFIG_HOME under Mono), a
+''' project made through the program's own New project form, and calls of the forms' handlers.
+''' </summary>
+Public Module TestEnv
+    Public Function NewAppData() As String
+        Dim dir As String = Path.Combine(Path.GetTempPath(), "scs-test-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(dir)
+        Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", dir)
+        Return dir
+    End Function
+
+    Public Function NewSettings() As String
+        Dim dir As String = NewAppData()
+        Settings.CheckAndCreateSettingsFile(False, "1.0.0", "1.1")
+        Return dir
+    End Function
+
+    ''' <summary>
+    ''' Runs a form's private event handler, as the control it handles would.
+    ''' </summary>
+    Public Sub Handler(target As Object, name As String, Optional e As EventArgs = Nothing)
+        target.GetType().GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(target, {Nothing, If(e, EventArgs.Empty)})
+    End Sub
+
+    ''' <summary>
+    ''' The IDE as the program's forms reach it (its default instance), shown.
+    ''' </summary>
+    Public Function Ide() As StarlyCodeIDE
+        Return TellaZo.My.MyProject.Forms.StarlyCodeIDE
+    End Function
+
+    ''' <summary>
+    ''' Makes project "Site" in a new temporary folder with the New project form's Ok, shows the
+    ''' IDE on it and returns the project folder.
+    ''' </summary>
+    Public Function NewIdeProject() As String
+        Dim root As String = NewSettings()
+        Dim np As New NewProject()
+        np.TextBox1.Text = "Site"
+        np.TextBox2.Text = root
+        Handler(np, "Button2_Click")
+        Ide().Show()
+        Application.DoEvents()
+        Return Path.Combine(root, "Site")
+    End Function
+
+    ''' <summary>
+    ''' Closes the IDE without its questions, so the next test gets a new one.
+    ''' </summary>
+    Public Sub CloseIde()
+        TellaZo.My.MyProject.Forms.StarlyCodeIDE.Dispose()
+        TellaZo.My.MyProject.Forms.StarlyCodeIDE = Nothing
+    End Sub
+End Module
