@@ -92,7 +92,7 @@ Public Class NewProject
         SendMessage(TextBox2.Handle, &HD3, 2, BtnExplore.Width << 16)
 
         If String.IsNullOrWhiteSpace(SettingsManager.Settings.DefaultFolder) Then
-            TextBox2.Text = Path.Combine(My.Computer.FileSystem.SpecialDirectories.MyDocuments, "StarlyCode Studio\Projects\")
+            TextBox2.Text = Path.Combine(My.Computer.FileSystem.SpecialDirectories.MyDocuments, "StarlyCode Studio", "Projects")
         Else
             TextBox2.Text = SettingsManager.Settings.DefaultFolder
         End If
