@@ -125,14 +125,6 @@ Partial Public Class StarlyCodeIDE
                     Case Is < Language.HTML, Language.JS - 1, Language.JS
                         RunReleaseMenu1.Enabled = False
                         RunReleaseCtxNotify.Enabled = False
-                    Case Language.PHP
-                        If Settings.UseWebServer Then
-                            RunReleaseMenu1.Enabled = True
-                            RunReleaseCtxNotify.Enabled = True
-                        Else
-                            RunReleaseMenu1.Enabled = False
-                            RunReleaseCtxNotify.Enabled = False
-                        End If
                     Case Else
                         RunReleaseMenu1.Enabled = True
                         RunReleaseCtxNotify.Enabled = True
