@@ -199,6 +199,7 @@ Partial Public Class StarlyCodeIDE
 
                 ' VARIOUS PARTS
                 BottomStrip1.BackColor = CustomColors._dark_colorBackground
+                MenuBottom.BackColor = CustomColors._dark_colorBackground
 
                 ' ICON TEXT COLOR
                 StatusBtStrip1.ForeColor = CustomColors._dark_colorText
@@ -357,6 +358,7 @@ Partial Public Class StarlyCodeIDE
 
                 ' VARIOUS PARTS
                 BottomStrip1.BackColor = CustomColors._light_colorBackground
+                MenuBottom.BackColor = CustomColors._light_colorBackground
 
                 ' ICON TEXT COLOR
                 StatusBtStrip1.ForeColor = CustomColors._light_colorText

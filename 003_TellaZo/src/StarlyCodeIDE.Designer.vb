@@ -630,7 +630,6 @@ Partial Class StarlyCodeIDE
         Me.DarkThemeMenu1.Name = "DarkThemeMenu1"
         Me.DarkThemeMenu1.Size = New System.Drawing.Size(240, 26)
         Me.DarkThemeMenu1.Text = "Dark Theme"
-        Me.DarkThemeMenu1.Visible = False
         '
         'SaveAutoMenu1
         '
