@@ -36,17 +36,20 @@ Public Module TestEnv
     End Function
 
     ''' <summary>
-    ''' Makes project "Site" in a new temporary folder with the New project form's Ok, shows the
+    ''' Makes project "Site" in a new temporary folder with the New project form's Ok, shows a new
     ''' IDE on it and returns the project folder.
     ''' </summary>
     Public Function NewIdeProject() As String
         Dim root As String = NewSettings()
+        TellaZo.My.MyProject.Forms.StarlyCodeIDE = Nothing
         Dim np As New NewProject()
         np.TextBox1.Text = "Site"
         np.TextBox2.Text = root
         Handler(np, "Button2_Click")
         Ide().Show()
         Application.DoEvents()
+        ' One tick of the interface timer, as the running program has within a moment.
+        Handler(Ide(), "UpdateInterface_Tick")
         Return Path.Combine(root, "Site")
     End Function
 
