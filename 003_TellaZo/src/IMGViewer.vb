@@ -7,7 +7,8 @@ Public Class IMGViewer
             Clipboard.SetText(ImgLoad)
             ' Image.FromFile keeps the file locked while the image is alive, so it is disposed on
             ' closing.
-            ImageFile = Image.FromFile(ImgLoad)
+            ' libgdiplus opens the path itself, without Mono's backslash mapping.
+            ImageFile = Image.FromFile(ImgLoad.Replace("\"c, IO.Path.DirectorySeparatorChar))
             PictureBox1.Image = ImageFile
             PictureBox1.Visible = True
             Me.Text = ImgLoad & " - StarlyCode Studio"

@@ -297,6 +297,8 @@ Partial Class StarlyCodeIDE
         '
         'RecentProjectsMenu1
         '
+        ' Mono opens a drop-down, raising DropDownOpening that fills it, only when it has an item.
+        Me.RecentProjectsMenu1.DropDownItems.Add(String.Empty)
         Me.RecentProjectsMenu1.Name = "RecentProjectsMenu1"
         Me.RecentProjectsMenu1.Size = New System.Drawing.Size(200, 26)
         Me.RecentProjectsMenu1.Text = "Recent Projects"
