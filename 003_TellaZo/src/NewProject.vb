@@ -234,7 +234,7 @@ Public Class NewProject
         ' Example: Directory "C:\P" and FullPath "C:\P\Site" give sheet "C:\P\Site\index.html",
         ' then sheetPath "Site\index.html" once the leading separator is dropped.
         Dim sheet = Path.Combine(Manager.Project.ProjectPaths.Paths.FullPath, indexName)
-        Dim sheetPath As String = sheet.Replace(Manager.Project.ProjectPaths.Paths.Directory, String.Empty)
+        Dim sheetPath As String = sheet.Replace(Manager.Project.ProjectPaths.Paths.Directory, String.Empty).Replace("/", "\")
         If sheetPath.StartsWith("\") Or sheetPath.StartsWith("/") Then sheetPath = sheetPath.Substring(1)
         Dim parentFolder As String = Path.GetDirectoryName(sheetPath)
 

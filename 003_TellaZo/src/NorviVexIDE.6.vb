@@ -220,7 +220,7 @@ Partial Public Class StarlyCodeIDE
         Dim newResPath As String = Path.Combine(Path.GetDirectoryName(resPath), NewLabel)
 
         Dim treePath As String = ExplorerTreeView.SelectedNode.FullPath
-        Dim newPath As String = Path.Combine(Path.GetDirectoryName(treePath), NewLabel)
+        Dim newPath As String = Path.Combine(Path.GetDirectoryName(treePath), NewLabel).Replace("/", "\")
 
         If e.Label Is Nothing OrElse e.Label.Length = 0 Then
             e.CancelEdit = True
@@ -262,8 +262,9 @@ Partial Public Class StarlyCodeIDE
 
         Catch ex As Exception
             e.CancelEdit = True
+            Dim justCreated As Boolean = isJustCreated
             CancelFileRenaming(ex.Message, True)
-            SetFileRenaming(isJustCreated)
+            SetFileRenaming(justCreated)
         End Try
 
     End Sub
@@ -293,7 +294,7 @@ Partial Public Class StarlyCodeIDE
             ' reopened.
             tabsToBeClosedList = TabsOpenedBySpecificFolderPath(resPath)
             For Each tabStrip In tabsToBeClosedList
-                Dim TPath As String = GetTreePath(tabStrip)
+                Dim TPath As String = GetTreePath(tabStrip).Replace(treePath, newTreePath)
                 CloseTab(tabStrip, TPath)
             Next
 

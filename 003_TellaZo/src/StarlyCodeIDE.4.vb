@@ -47,7 +47,7 @@ Partial Public Class StarlyCodeIDE
     ''' without the folder that holds the project. "C:\P\Site\index.html" gives "Site\index.html".
     ''' </summary>
     Private Function GetTreePath(fullPath As String) As String
-        Return fullPath.Replace(ProjectPaths.Paths.Directory, String.Empty).TrimStart("\"c, "/"c)
+        Return fullPath.Replace(ProjectPaths.Paths.Directory, String.Empty).Replace("/", "\").TrimStart("\"c, "/"c)
     End Function
 
     ''' <summary>
