@@ -286,17 +286,18 @@ Public Class Manager
 #End Region
 
             Public Shared Sub SetActivitiesList(ByVal code As String, ByVal lang As StarlyIDEtoolsNS.Language)
-                Dim activitiesPattern As String = String.Empty
+                ' A language without activities matches nothing, so no other file's list is kept.
+                Dim activitiesPattern As String = "(?!)"
                 Select Case lang
                     Case HTML, HTA
                         activitiesPattern = "<!--((?i)add|change|delete|hack|improve|undone|todo):(.+?)-->"
                     Case CSS
                         activitiesPattern = "\/\*((?i)add|change|delete|hack|improve|undone|todo):(.+?)\*\/"
-                    Case JS, SCRES, VB
+                    Case JS, SCRES, CSHARP
                         activitiesPattern = "\/\/((?i)add|change|delete|hack|improve|undone|todo):(.+)"
                     Case PHP, XML
                         activitiesPattern = "#((?i)add|change|delete|hack|improve|undone|todo):(.+)"
-                    Case VBS
+                    Case VBS, VB
                         activitiesPattern = "'((?i)add|change|delete|hack|improve|undone|todo):(.+)"
                 End Select
                 If Not String.IsNullOrEmpty(activitiesPattern) Then
@@ -313,9 +314,9 @@ Public Class Manager
                     Case CSS
                         item = item.Substring(2)
                         item = item.Substring(0, item.Length - 2)
-                    Case JS, SCRES, VB
+                    Case JS, SCRES, CSHARP
                         item = item.Substring(2)
-                    Case PHP, XML, VBS
+                    Case PHP, XML, VBS, VB
                         item = item.Substring(1)
                 End Select
                 item = item.Replace(Environment.NewLine, "")

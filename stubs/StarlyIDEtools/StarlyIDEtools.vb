@@ -188,6 +188,11 @@ Public Class StarlyIDEtools : Inherits RichTextBox : Implements ComponentModel.I
         Restore(redoList, undoList)
     End Sub
 
+    ''' <summary>Mono's SelectAll selects nothing when the text ends with a line break.</summary>
+    Public Shadows Sub SelectAll()
+        [Select](0, TextLength)
+    End Sub
+
     Public Shadows Sub ClearUndo()
         undoList.Clear()
         redoList.Clear()
@@ -284,6 +289,13 @@ Public Class StarlyIDEtools : Inherits RichTextBox : Implements ComponentModel.I
         Private Sub ReplaceOne()
             If findBox.Text <> "" AndAlso String.Equals(tb.SelectedText, findBox.Text, StringComparison.OrdinalIgnoreCase) Then tb.SelectedText = replaceBox.Text
             FindNext()
+        End Sub
+
+        ''' <summary>Under Mono the editor's form takes no keys again unless it is activated.</summary>
+        Protected Overrides Sub OnFormClosed(e As FormClosedEventArgs)
+            MyBase.OnFormClosed(e)
+            tb.FindForm()?.Activate()
+            tb.Focus()
         End Sub
 
         Private Sub ReplaceAll()
