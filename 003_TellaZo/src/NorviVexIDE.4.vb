@@ -12,7 +12,7 @@ Partial Public Class StarlyCodeIDE
 
 #Region "Logica_Explorer"
 
-    Private Sub addTempFile(rootDir As String, selectedNode As TreeNode, selectedNodeParent As TreeNode)
+    Private Sub addTempFile(rootDir As String, selectedNode As TreeNode, selectedNodeParent As TreeNode, Optional fileExt As String = ".sc")
         Try
 
             Dim newNode As TreeNode
@@ -27,7 +27,7 @@ Partial Public Class StarlyCodeIDE
             End If
 
             Dim fileDir = Path.Combine(ProjectPaths.Paths.Directory, rootDir)
-            Dim fileName = CheckFileName("File", ".sc", fileDir, 1)
+            Dim fileName = CheckFileName("File", fileExt, fileDir, 1)
             Dim filePath = Path.Combine(fileDir, fileName)
 
             ' The name was just chosen as free, so this branch only fails if the file appears
@@ -72,26 +72,9 @@ Partial Public Class StarlyCodeIDE
     End Function
 
     Private Sub NewSVGMenu1_Click(sender As Object, e As EventArgs) Handles NewSVGCtxExplorer.Click, NewSVGMenu1.Click
-        ' As addTempFile, but the new empty file is File1.svg (or the first free number), beside
-        ' the selected node or in the project's root when nothing is selected.
-        Try
-            Dim node As TreeNode = If(ExplorerTreeView.SelectedNode, ExplorerTreeView.Nodes(0))
-            Dim rootDir As String = node.FullPath
-            If Path.HasExtension(rootDir) Then
-                rootDir = Path.GetDirectoryName(rootDir)
-                node = node.Parent
-            End If
-
-            Dim fileDir = Path.Combine(ProjectPaths.Paths.Directory, rootDir)
-            Dim fileName = CheckFileName("File", ".svg", fileDir, 1)
-            File.WriteAllText(Path.Combine(fileDir, fileName), String.Empty)
-            ExplorerTreeView.SelectedNode = node.Nodes.Add(fileName)
-            Project.Services.AddNewFileToSolution(rootDir, fileName)
-
-            SetFileRenaming(True)
-        Catch ex As Exception
-            MsgBox(ex.Message, MsgBoxStyle.Critical, My.Resources.AppResources.app_name)
-        End Try
+        ' A new empty File1.svg (or the first free number), made as addTempFile makes a new file.
+        Dim node As TreeNode = If(ExplorerTreeView.SelectedNode, ExplorerTreeView.Nodes(0))
+        addTempFile(node.FullPath, node, node.Parent, ".svg")
     End Sub
 
     Private Sub OpenProjectMenu1_Click(sender As Object, e As EventArgs) Handles OpenProjectMenu1.Click
