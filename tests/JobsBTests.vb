@@ -80,25 +80,12 @@ Public Class JobsBTests
     <Fact>
     Public Sub HelpersCopyPathsOpenTheFolderAndExpandOrCollapse()
         Dim dir As String = NewIdeProject()
-        Dim bin As String = Path.Combine(dir, "bin")
-        Directory.CreateDirectory(bin)
-        File.WriteAllText(Path.Combine(bin, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$1"" > """ & bin & "/opened""" & vbLf)
-        Process.Start("chmod", "+x """ & Path.Combine(bin, "xdg-open") & """").WaitForExit()
-        Environment.SetEnvironmentVariable("PATH", bin & ":" & Environment.GetEnvironmentVariable("PATH"))
-
         Pick("index.html")
         Handler(Ide(), "CopyPathCtxExplorer_Click")
         Assert.Equal(Path.Combine(dir, "index.html"), Clipboard.GetText().Replace("\", "/"))
         Handler(Ide(), "CopyWebPathCtxExplorer_Click")
         Assert.Equal("Site/index.html", Clipboard.GetText())
-        Handler(Ide(), "OpenInExplorerCtxExplorer_Click")
-        For i = 1 To 50
-            If File.Exists(Path.Combine(bin, "opened")) Then Exit For
-            Threading.Thread.Sleep(100)
-        Next
-        Assert.Equal(dir, File.ReadAllText(Path.Combine(bin, "opened")).Trim().Trim(""""c))
-
-        Environment.SetEnvironmentVariable("PATH", Environment.GetEnvironmentVariable("PATH").Substring(bin.Length + 1))
+        Assert.Equal(dir, Opened(Sub() Handler(Ide(), "OpenInExplorerCtxExplorer_Click"))(0))
         Handler(Ide(), "CollapseAllCtxExplorer_Click")
         Assert.False(Ide().ExplorerTreeView.Nodes(0).IsExpanded)
         Handler(Ide(), "ExpandAllCtxExplorer_Click")

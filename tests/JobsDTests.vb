@@ -9,28 +9,12 @@ Imports Xunit
 
 ''' <summary>
 ''' Jobs 15, 16, 17 and 22: export, run, the web server and the tray icon. What the program hands
-''' to the desktop's opener is caught by an xdg-open of this class's own, put first on PATH.
+''' to the desktop's opener is caught by the tests' own xdg-open (TestEnv.Opened).
 ''' </summary>
 Public Class JobsDTests
-    Private Shared ReadOnly bin As String = Path.Combine(Path.GetTempPath(), "scs-open-" & Guid.NewGuid().ToString("N"))
-
-    Shared Sub New()
-        Directory.CreateDirectory(bin)
-        File.WriteAllText(Path.Combine(bin, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$*"" > """ & bin & "/log""" & vbLf)
-        Process.Start("chmod", "+x """ & bin & "/xdg-open""").WaitForExit()
-        Environment.SetEnvironmentVariable("PATH", bin & ":" & Environment.GetEnvironmentVariable("PATH"))
-    End Sub
-
-    ''' <summary>Runs the action and returns what it asked the opener to open.</summary>
-    Private Shared Function Opened(action As Action) As String
-        Dim log As String = Path.Combine(bin, "log")
-        File.Delete(log)
-        action()
-        For i As Integer = 1 To 50
-            If File.Exists(log) AndAlso File.ReadAllText(log).EndsWith(vbLf) Then Return File.ReadAllText(log).Trim().Replace("\", "/")
-            Thread.Sleep(100)
-        Next
-        Return Nothing
+    ''' <summary>Runs the action and returns the path or address it asked the opener to open.</summary>
+    Private Shared Function Shown(action As Action) As String
+        Return Opened(action)(0).Replace("\", "/")
     End Function
 
     ''' <summary>Sets the folder the export dialog would give, then runs the export timer's ticks.</summary>
@@ -46,8 +30,7 @@ Public Class JobsDTests
         Dim dir As String = NewIdeProject()
         Dim target As String = Path.Combine(Path.GetDirectoryName(dir), "out")
         Directory.CreateDirectory(target)
-        Dim shown As String = Opened(Sub() Export(target, 100))
-        Assert.Equal(Path.Combine(target, "Site"), shown)
+        Assert.Equal(Path.Combine(target, "Site"), Shown(Sub() Export(target, 100)))
         Assert.True(Directory.Exists(Path.Combine(target, "Site", "style")))
         Assert.Equal(File.ReadAllText(Path.Combine(dir, "index.html")), File.ReadAllText(Path.Combine(target, "Site", "index.html")))
         Assert.False(File.Exists(Path.Combine(target, "Site", "Site.scsln")))
@@ -62,7 +45,7 @@ Public Class JobsDTests
     <Fact>
     Public Sub RunOpensTheCurrentPageInTheBrowser()
         Dim dir As String = NewIdeProject()
-        Assert.Equal(Path.Combine(dir, "index.html"), Opened(Sub() Handler(Ide(), "RunReleaseMenu1_Click")))
+        Assert.Equal(Path.Combine(dir, "index.html"), Shown(Sub() Handler(Ide(), "RunReleaseMenu1_Click")))
         ' Without a web server a PHP page can still be run, so that it asks to configure one; CSS cannot.
         Ide().CurrentTB.Language = StarlyIDEtoolsNS.Language.PHP
         Handler(Ide(), "UpdateInterface_Tick")
@@ -99,8 +82,8 @@ Public Class JobsDTests
                 Thread.Sleep(100)
             Next
 
-            Assert.Equal(address & "index.php", Opened(Sub() Handler(Ide(), "RunLocalhostMenu1_Click")))
-            Assert.Equal(address & "Site/index.html", Opened(Sub() Handler(Ide(), "RunReleaseMenu1_Click")))
+            Assert.Equal(address & "index.php", Shown(Sub() Handler(Ide(), "RunLocalhostMenu1_Click")))
+            Assert.Equal(address & "Site/index.html", Shown(Sub() Handler(Ide(), "RunReleaseMenu1_Click")))
             Assert.True(File.Exists(Path.Combine(www, "StarlyCode", "Site", "index.html")))
             Assert.False(File.Exists(Path.Combine(www, "StarlyCode", "Site", "Site.scsln")))
 
@@ -108,7 +91,7 @@ Public Class JobsDTests
             Assert.True(Ide().UseWebServerMenu1.Checked)
             Ide().UseWebServerMenu1.Checked = False
             Assert.False(Settings.UseWebServer)
-            Assert.Equal(Path.Combine(dir, "index.html"), Opened(Sub() Handler(Ide(), "RunReleaseMenu1_Click")))
+            Assert.Equal(Path.Combine(dir, "index.html"), Shown(Sub() Handler(Ide(), "RunReleaseMenu1_Click")))
         Finally
             Process.Start("kill", php.Id.ToString()).WaitForExit()
             CloseIde()
@@ -123,7 +106,7 @@ Public Class JobsDTests
         f.WindowState = FormWindowState.Minimized
         Handler(f, "Notify1_MouseClick", New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
         Assert.Equal(FormWindowState.Normal, f.WindowState)
-        Assert.Equal(Path.Combine(dir, "index.html"), Opened(Sub() f.RunReleaseCtxNotify.PerformClick()))
+        Assert.Equal(Path.Combine(dir, "index.html"), Shown(Sub() f.RunReleaseCtxNotify.PerformClick()))
         f.Width = 900
         f.ExitCtxNotify.PerformClick()
         Assert.True(f.IsDisposed)
@@ -153,7 +136,7 @@ Public Class JobsDTests
         File.WriteAllText(sln, File.ReadAllText(sln).Replace("#end project-files", "file:['Site\gone.css']" & vbLf & "#end project-files").Replace("#end project-folders", "folder:['..\outside']" & vbLf & "#end project-folders"))
         Dim target As String = Path.Combine(Path.GetDirectoryName(dir), "out")
         Directory.CreateDirectory(target)
-        Opened(Sub() Export(target, 100))
+        Shown(Sub() Export(target, 100))
         Assert.Contains(AppResources.warning_export_file_not_found.Replace("%filename%", "gone.css").Split("%"c)(0), Ide().Logcat.Text)
         Assert.Contains(AppResources.info_export_comp_completed, Ide().Logcat.Text)
         Assert.True(File.Exists(Path.Combine(target, "Site", "index.html")))

@@ -9,30 +9,6 @@ Imports Xunit
 ''' Jobs 18 to 21 and 23: window layouts, options, views, help and About, exit.
 ''' </summary>
 Public Class JobsETests
-    ''' <summary>
-    ''' Puts a recording xdg-open and cmd first on PATH; returns the file they write their
-    ''' arguments to.
-    ''' </summary>
-    Private Shared Function RecordOpens() As String
-        Dim dir As String = Path.Combine(Path.GetTempPath(), "scs-bin-" & Guid.NewGuid().ToString("N"))
-        Directory.CreateDirectory(dir)
-        Dim log As String = Path.Combine(dir, "opened")
-        For Each name As String In {"xdg-open", "cmd"}
-            File.WriteAllText(Path.Combine(dir, name), "#!/bin/sh" & vbLf & "echo ""$*"" >> '" & log & "'" & vbLf)
-            Process.Start("chmod", "+x " & Path.Combine(dir, name)).WaitForExit()
-        Next
-        Environment.SetEnvironmentVariable("PATH", dir & ":" & Environment.GetEnvironmentVariable("PATH"))
-        Return log
-    End Function
-
-    Private Shared Function WaitLines(log As String, count As Integer) As String()
-        For i As Integer = 1 To 50
-            If File.Exists(log) AndAlso File.ReadAllLines(log).Length >= count Then Exit For
-            Thread.Sleep(100)
-        Next
-        Return If(File.Exists(log), File.ReadAllLines(log), New String() {})
-    End Function
-
     <Fact>
     Public Sub LayoutIsSavedAppliedRenamedAndDeleted()
         NewIdeProject()
@@ -138,9 +114,7 @@ Public Class JobsETests
         Assert.False(w.SplitContainer2.Panel2Collapsed)
         Assert.True(w.ListActivities.Visible)
 
-        Dim log As String = RecordOpens()
-        w.ViewTerminalMenu1.PerformClick()
-        Assert.Contains("cd /d " & dir, WaitLines(log, 1)(0))
+        Assert.Contains("cd /d " & dir, Opened(Sub() w.ViewTerminalMenu1.PerformClick())(0))
         CloseIde()
     End Sub
 
@@ -148,22 +122,21 @@ Public Class JobsETests
     Public Sub HelpLinksAndAboutOpen()
         NewIdeProject()
         Dim w As StarlyCodeIDE = Ide()
-        Dim log As String = RecordOpens()
-        w.WebsiteMenu1.PerformClick()
-        w.PrivacyMenu1.PerformClick()
-        w.SampleProjectsMenu1.PerformClick()
-        w.ContributeMenu1.PerformClick()
-        Dim opened As String() = WaitLines(log, 4)
+        Dim given As String() = Opened(Sub()
+                                           w.WebsiteMenu1.PerformClick()
+                                           w.PrivacyMenu1.PerformClick()
+                                           w.SampleProjectsMenu1.PerformClick()
+                                           w.ContributeMenu1.PerformClick()
+                                       End Sub, 4)
         Dim links As String() = {TellaZo.My.Resources.AppResources.link_norvivex, TellaZo.My.Resources.AppResources.link_privacy, TellaZo.My.Resources.AppResources.link_sample_projects, TellaZo.My.Resources.AppResources.link_paypal}
-        Assert.Equal(links.OrderBy(Function(s) s), opened.OrderBy(Function(s) s))
+        Assert.Equal(links.OrderBy(Function(s) s), given.OrderBy(Function(s) s))
 
         w.InfoMenu1.PerformClick()
         Dim about As About = TellaZo.My.MyProject.Forms.About
         Assert.True(about.Visible)
         Dim v As Version = Reflection.Assembly.GetEntryAssembly().GetName().Version
         Assert.Equal($"Version {v.Major}.{v.Minor}.{v.Build}", about.LblVersion.Text)
-        Handler(about, "LblLink_LinkClicked", New LinkLabelLinkClickedEventArgs(Nothing))
-        Assert.Equal(about.LblLink.Text, WaitLines(log, 5)(4))
+        Assert.Equal(about.LblLink.Text, Opened(Sub() Handler(about, "LblLink_LinkClicked", New LinkLabelLinkClickedEventArgs(Nothing)))(0))
         about.Dispose()
         TellaZo.My.MyProject.Forms.About = Nothing
         CloseIde()

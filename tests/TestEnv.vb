@@ -1,5 +1,6 @@
 Imports System.IO
 Imports System.Reflection
+Imports System.Threading
 Imports SettingsManager
 Imports TellaZo
 
@@ -8,6 +9,38 @@ Imports TellaZo
 ''' project made through the program's own New project form, and calls of the forms' handlers.
 ''' </summary>
 Public Module TestEnv
+    ''' <summary>
+    ''' An xdg-open and a cmd of the tests' own, first on PATH for the whole run: each writes its
+    ''' arguments as a line of this file, so a test sees what the program handed to the desktop.
+    ''' </summary>
+    Public ReadOnly OpenLog As String = RecordOpens()
+
+    Private Function RecordOpens() As String
+        Dim dir As String = Path.Combine(Path.GetTempPath(), "scs-bin-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(dir)
+        Dim log As String = Path.Combine(dir, "opened")
+        For Each name As String In {"xdg-open", "cmd"}
+            File.WriteAllText(Path.Combine(dir, name), "#!/bin/sh" & vbLf & "echo ""$*"" >> '" & log & "'" & vbLf)
+            Process.Start("chmod", "+x " & Path.Combine(dir, name)).WaitForExit()
+        Next
+        Environment.SetEnvironmentVariable("PATH", dir & ":" & Environment.GetEnvironmentVariable("PATH"))
+        Return log
+    End Function
+
+    ''' <summary>
+    ''' Runs the action and returns the lines it gave the opener or the terminal, waiting up to
+    ''' five seconds for count of them.
+    ''' </summary>
+    Public Function Opened(action As Action, Optional count As Integer = 1) As String()
+        File.Delete(OpenLog)
+        action()
+        For i As Integer = 1 To 50
+            If File.Exists(OpenLog) AndAlso File.ReadAllLines(OpenLog).Length >= count Then Exit For
+            Thread.Sleep(100)
+        Next
+        Return If(File.Exists(OpenLog), File.ReadAllLines(OpenLog), New String() {})
+    End Function
+
     Public Function NewAppData() As String
         Dim dir As String = Path.Combine(Path.GetTempPath(), "scs-test-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(dir)
