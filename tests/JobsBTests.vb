@@ -57,12 +57,13 @@ Public Class JobsBTests
 
         Pick()
         Handler(Ide(), "NewSVGMenu1_Click")
-        Label("logo.svg")
-        Assert.True(File.Exists(Path.Combine(dir, "logo.svg")))
-        Assert.Contains("file:['Site\logo.svg']", Sln(dir))
-        Assert.Equal("logo.svg", Ide().ExplorerTreeView.SelectedNode.Text)
+        Label("style.svg")
+        Assert.True(File.Exists(Path.Combine(dir, "style.svg")))
+        Assert.Contains("file:['Site\style.svg']", Sln(dir))
+        Assert.Equal("style.svg", Ide().ExplorerTreeView.SelectedNode.Text)
 
-        ' The folder's open tab closes and leaves the solution's tab list.
+        ' The folder's open tab closes and leaves the solution's tab list; the root's style.svg,
+        ' whose path begins like the folder's, keeps its entries.
         Pick("style")
         Handler(Ide(), "RenameCtxExplorer_Click")
         Label("assets")
@@ -71,8 +72,10 @@ Public Class JobsBTests
         Assert.Contains("folder:['Site\assets\js']", Sln(dir))
         Assert.Contains("file:['Site\assets\js\app.js']", Sln(dir))
         Assert.DoesNotContain("tab:['Site\assets", Sln(dir))
-        Assert.DoesNotContain("style", Sln(dir))
-        Assert.Equal({"index.html", "logo.svg"}, Tabs())
+        Assert.DoesNotContain("style\", Sln(dir))
+        Assert.DoesNotContain("style']", Sln(dir))
+        Assert.Contains("tab:['Site\style.svg']", Sln(dir))
+        Assert.Equal({"index.html", "style.svg"}, Tabs())
         Assert.Equal("js", Pick("assets", "js").Text)
         CloseIde()
     End Sub

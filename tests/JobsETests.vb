@@ -30,9 +30,13 @@ Public Class JobsETests
         Dim f As New ManageWinLays()
         f.Show()
         Assert.Equal("SavedLay1", f.TextBox1.Text)
-        f.TextBox1.Text = "Wide"
-        f.BtnRename.PerformClick()
+        ' A name that stands inside the option keys changes only the entry's name.
+        For Each name In {"view", "Wide"}
+            f.TextBox1.Text = name
+            f.BtnRename.PerformClick()
+        Next
         Assert.Equal({"Wide"}, Settings.GetAllSavedWindowLays())
+        Assert.Contains(".layout_view_longmenu = ", Settings.GetSavedWindowLayOptions(1))
         Assert.Equal("Wide", f.ListBox1.Items(0))
         f.BtnDelete.PerformClick()
         Assert.Empty(Settings.GetAllSavedWindowLays())

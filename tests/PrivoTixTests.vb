@@ -61,28 +61,40 @@ Public Class PrivoTixTests
         Services.AddOpenedTabReferenceToSolution("Demo\css\main.css")
         Assert.True(Services.IsFolderInTheSolution("Demo\css\img"))
         Assert.Contains("main.css", IntelliSense.documents)
+        ' Siblings whose paths begin like the edited ones stay as they are.
+        For Each sibling In {"css2", "assets2"}
+            Services.AddNewFolderToSolution("Demo", sibling)
+            Services.AddNewFileToSolution("Demo\" & sibling, "a.css")
+            Services.AddOpenedTabReferenceToSolution("Demo\" & sibling & "\a.css")
+        Next
+        Services.AddNewFileToSolution("Demo\css", "main.css.map")
+        Dim siblings As String = "file:['Demo\css2\a.css']" & Environment.NewLine & "file:['Demo\assets2\a.css']"
 
         Services.RenameFolderInSolution("Demo\css", "Demo\assets")
         Services.RenameFileInSolution("Demo\assets\main.css", "Demo\assets\site.css")
         Dim content As String = File.ReadAllText(sPath)
-        Assert.DoesNotContain("Demo\css", content)
+        Assert.DoesNotContain("Demo\css\", content)
         Assert.Contains("folder:['Demo\assets\img']", content)
         Assert.Contains("file:['Demo\assets\site.css']", content)
         Assert.Contains("tab:['Demo\assets\site.css']", content)
-        Assert.Equal({"style", "img", "assets"}, IntelliSense.directories)
-        Assert.Equal({"index.html", "site.css"}, IntelliSense.documents)
+        Assert.Contains("file:['Demo\assets\main.css.map']", content)
+        Assert.Contains(siblings, content)
+        Assert.Contains("tab:['Demo\css2\a.css']", content)
+        Assert.Equal({"style", "img", "css2", "assets2", "assets"}, IntelliSense.directories)
+        Assert.Equal({"index.html", "a.css", "site.css"}, IntelliSense.documents)
 
         Services.DeleteFileFromSolution("Demo\index.html")
         Services.DeleteFolderFromSolution("Demo\assets")
         content = File.ReadAllText(sPath)
         Assert.DoesNotContain("index.html", content)
-        Assert.DoesNotContain("assets", content)
-        Assert.Equal({"style"}, IntelliSense.directories)
-        Assert.Empty(IntelliSense.documents)
-        Assert.Contains("#opened-tabs" & Environment.NewLine & "#end opened-tabs", content)
+        Assert.DoesNotContain("assets\", content)
+        Assert.Contains(siblings, content)
+        Assert.Equal({"style", "css2", "assets2"}, IntelliSense.directories)
+        Assert.Equal({"a.css"}, IntelliSense.documents)
+        Assert.Contains("#opened-tabs" & Environment.NewLine & "tab:['Demo\css2\a.css']" & Environment.NewLine & "tab:['Demo\assets2\a.css']" & Environment.NewLine & "#end opened-tabs", content)
 
         Services.SearchSolution(sPath, tree)
-        Assert.Equal({"style"}, tree.Nodes(0).Nodes.Cast(Of TreeNode).Select(Function(n) n.Text))
+        Assert.Equal({"style", "css2", "assets2"}, tree.Nodes(0).Nodes.Cast(Of TreeNode).Select(Function(n) n.Text))
     End Sub
 
     <Fact>

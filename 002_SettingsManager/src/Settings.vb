@@ -889,15 +889,14 @@ Public Class Settings
                     Continue For
                 End If
 
-                'Replace old lay name and creates the new layout
-                Dim thisNewSaveLay As String = thisSav.Replace(oldLayName, newLayName)
+                'Replace old lay name in the entry's head and creates the new layout
+                Dim thisNewSaveLay As String = thisSav.Replace(matchedString, "saved-lay:['" & newLayName & "', with:")
 
                 'Replace old layout with the new layout in settings
                 fileText = fileText.Replace(thisSav, thisNewSaveLay)
 
-                ' Every occurrence of the old name inside this entry was replaced, including any
-                ' inside its options. Identical copies of the entry elsewhere in the file were
-                ' replaced as well.
+                ' Only the head's name was replaced; the options keep their keys. Identical copies
+                ' of the entry elsewhere in the file were replaced as well.
                 Exit For
             Else
                 '  Saved lay definition is not present so the saved lay can not be readed and must be removed

@@ -533,8 +533,7 @@ Partial Public Class StarlyCodeIDE
         For Each fileMatch As Match In fileRegex.Matches(fileContent)
             Dim filePath As String = fileMatch.Value.Replace("file:['", String.Empty).Replace("']", String.Empty)
 
-            ' This is a substring test on the tree path, not an exact path match.
-            If filePath.Contains(treePath) Then
+            If Project.Services.IsInFolder(filePath, treePath) Then
                 referencesList.Add(filePath)
             End If
         Next

@@ -742,9 +742,9 @@ Public Class Manager
             End Function
 
             ''' <summary>
-            ''' Every folder and file entry that contains oldFolderPath has that text replaced,
-            ''' which also moves the paths of nested items. content.Replace changes every identical
-            ''' copy of an entry at once.
+            ''' The folder's own entry and every folder and file entry under it get newFolderPath in
+            ''' place of their leading oldFolderPath, which also moves the paths of nested items.
+            ''' content.Replace changes every identical copy of an entry at once.
             ''' </summary>
             Public Shared Sub RenameFolderInSolution(ByVal oldFolderPath As String, ByVal newFolderPath As String)
                 Dim oldFolderName As String = pth.GetFileName(oldFolderPath)
@@ -758,16 +758,18 @@ Public Class Manager
                 dirExp = New rex("(folder:)\['{1}.+?'\]")
                 For Each m As grx.Match In dirExp.Matches(content)
                     Dim tmpItem As String = m.Value
-                    If tmpItem.Contains(oldFolderPath) Then
-                        Dim mod_m As String = tmpItem.Replace(oldFolderPath, newFolderPath)
+                    Dim tmp As String = tmpItem.Replace("folder:['", String.Empty).Replace("']", String.Empty)
+                    If IsInFolder(tmp, oldFolderPath) Then
+                        Dim mod_m As String = "folder:['" & newFolderPath & tmp.Substring(oldFolderPath.Length) & "']"
                         content = content.Replace(tmpItem, mod_m)
                     End If
                 Next
                 fileExp = New rex("(file:)\['{1}.+?'\]")
                 For Each m As grx.Match In fileExp.Matches(content)
                     Dim tmpItem As String = m.Value
-                    If tmpItem.Contains(oldFolderPath) Then
-                        Dim mod_m As String = tmpItem.Replace(oldFolderPath, newFolderPath)
+                    Dim tmp As String = tmpItem.Replace("file:['", String.Empty).Replace("']", String.Empty)
+                    If IsInFolder(tmp, oldFolderPath) Then
+                        Dim mod_m As String = "file:['" & newFolderPath & tmp.Substring(oldFolderPath.Length) & "']"
                         content = content.Replace(tmpItem, mod_m)
                     End If
                 Next
@@ -789,9 +791,9 @@ Public Class Manager
                 fileExp = New rex("(file:)\['{1}.+?'\]")
                 For Each m As grx.Match In fileExp.Matches(content)
                     Dim tmpItem As String = m.Value
-                    ' Only the first file entry that contains oldFilePath is changed.
-                    If tmpItem.Contains(oldFilePath) Then
-                        Dim mod_m As String = tmpItem.Replace(oldFilePath, newFilePath)
+                    ' Only the first file entry that equals oldFilePath is changed.
+                    If tmpItem = "file:['" & oldFilePath & "']" Then
+                        Dim mod_m As String = "file:['" & newFilePath & "']"
                         content = content.Replace(tmpItem, mod_m)
                         Exit For
                     End If
@@ -803,15 +805,15 @@ Public Class Manager
             End Sub
 
             ''' <summary>
-            ''' Every folder, file and tab entry whose path contains treePath is removed, so nested
-            ''' content goes with the folder. This is a substring test, not a prefix test.
+            ''' The folder's own entry and every folder, file and tab entry under it are removed, so
+            ''' nested content goes with the folder.
             ''' </summary>
             Public Shared Sub DeleteFolderFromSolution(ByVal treePath As String)
                 Dim content As String = vfl.ReadAllText(ProjectPaths.Paths.SolutionPath)
                 Dim dirExp As New rex("(folder:)\['{1}.+?'\]")
                 For Each m As grx.Match In dirExp.Matches(content)
                     Dim tmp As String = m.Value.Replace("folder:['", String.Empty).Replace("']", String.Empty)
-                    If tmp.Contains(treePath) Then
+                    If IsInFolder(tmp, treePath) Then
                         content = content.Replace(m.Value, String.Empty)
                         ' The name counts read the solution file on disk. Until the write below,
                         ' that file still holds the entries being removed here.
@@ -821,7 +823,7 @@ Public Class Manager
                 Dim fileExp As New rex("(file:)\['{1}.+?'\]")
                 For Each m As grx.Match In fileExp.Matches(content)
                     Dim tmp As String = m.Value.Replace("file:['", String.Empty).Replace("']", String.Empty)
-                    If tmp.Contains(treePath) Then
+                    If IsInFolder(tmp, treePath) Then
                         content = content.Replace(m.Value, String.Empty)
                         RemoveFileFromIntelliSenseDoc(pth.GetFileName(tmp))
                     End If
@@ -868,7 +870,7 @@ Public Class Manager
                             Exit For
                         End If
                     Else
-                        If tmp.Contains(treePath) Then
+                        If IsInFolder(tmp, treePath) Then
                             content = content.Replace(m.Value, String.Empty)
                         End If
                     End If
@@ -884,8 +886,9 @@ Public Class Manager
                 Dim tabsExp As New rex("(tab:)\['{1}.+?'\]")
                 For Each m As grx.Match In tabsExp.Matches(content)
                     Dim tmpItem As String = m.Value
-                    If tmpItem.Contains(oldPath) Then
-                        Dim mod_m As String = tmpItem.Replace(oldPath, newPath)
+                    Dim tmp As String = tmpItem.Replace("tab:['", String.Empty).Replace("']", String.Empty)
+                    If If(isFile, tmp = oldPath, IsInFolder(tmp, oldPath)) Then
+                        Dim mod_m As String = "tab:['" & newPath & tmp.Substring(oldPath.Length) & "']"
                         content = content.Replace(tmpItem, mod_m)
                         If isFile Then
                             Exit For
@@ -902,13 +905,20 @@ Public Class Manager
                 Dim dirExp As New rex("(folder:)\['{1}.+?'\]")
                 For Each m As grx.Match In dirExp.Matches(content)
                     Dim tmp As String = m.Value.Replace("folder:['", String.Empty).Replace("']", String.Empty)
-                    ' This is an exact path match, unlike delete and rename, which act on any
-                    ' entry that contains the path.
+                    ' This is an exact path match, unlike folder delete and rename, which also act
+                    ' on the entries under the path.
                     If tmp = folderPath Then
                         Return True
                     End If
                 Next
                 Return False
+            End Function
+
+            ''' <summary>
+            ''' True when path is folderPath itself or lies under it: "Site\pics" is not under "Site\pic".
+            ''' </summary>
+            Public Shared Function IsInFolder(ByVal path As String, ByVal folderPath As String) As Boolean
+                Return path = folderPath OrElse path.StartsWith(folderPath & "\", ste.Ordinal)
             End Function
 
             Public Shared Function IsFileInTheSolution(ByVal filePath As String) As Boolean
