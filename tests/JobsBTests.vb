@@ -85,7 +85,7 @@ Public Class JobsBTests
         Dim dir As String = NewIdeProject()
         Pick("index.html")
         Handler(Ide(), "CopyPathCtxExplorer_Click")
-        Assert.Equal(Path.Combine(dir, "index.html"), Clipboard.GetText().Replace("\", "/"))
+        Assert.Equal(Path.Combine(dir, "index.html"), Clipboard.GetText())
         Handler(Ide(), "CopyWebPathCtxExplorer_Click")
         Assert.Equal("Site/index.html", Clipboard.GetText())
         Assert.Equal(dir, Opened(Sub() Handler(Ide(), "OpenInExplorerCtxExplorer_Click"))(0))
@@ -154,6 +154,14 @@ Public Class JobsBTests
         Assert.Equal("png", File.ReadAllText(Path.Combine(dir, "pic2.png")))
         Assert.Contains("file:['Site\pic2.png']", Sln(dir))
         Assert.Equal("pic2.png", node.Parent.Nodes("Site\pic2.png\").Text)
+
+        ' With nothing selected (as right after the project opens), the file goes into the root.
+        Ide().ExplorerTreeView.SelectedNode = Nothing
+        Dim icon As String = Path.Combine(Path.GetDirectoryName(dir), "icon.png")
+        File.WriteAllText(icon, "png")
+        Ide().GetType().GetMethod("addResourceToProject", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Ide(), {icon})
+        Assert.True(File.Exists(Path.Combine(dir, "icon.png")))
+        Assert.Contains("file:['Site\icon.png']", Sln(dir))
         CloseIde()
     End Sub
 End Class

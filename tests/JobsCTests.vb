@@ -49,10 +49,31 @@ Public Class JobsCTests
         Handler(Ide(), "RedoMenu1_Click")
         Assert.Equal("", tb.Text)
         Handler(Ide(), "UndoMenu1_Click")
+        ' Paste puts in the copied text alone, as plain text.
+        tb.Select(0, 2)
+        Handler(Ide(), "CopyMenu1_Click")
+        tb.Select(tb.TextLength, 0)
+        Handler(Ide(), "PasteMenu1_Click")
+        Assert.Equal("ab" & vbLf & "cd" & vbLf & "ab", tb.Text)
         tb.Select(4, 0)
         Tick()
         Assert.Equal("2:2", Ide().LineColumnBtStrip1.Text)
         Assert.True(Ide().UndoMenu1.Enabled)
+
+        ' Keys typed on the display (xdotool) reach the editor through the message loop, as a
+        ' user's do, while the list of project names shows; Down and Enter insert a name.
+        tb.Text = ""
+        Dim typing = Process.Start("xdotool", "windowfocus --sync " & Ide().Handle.ToInt64() & " type --delay 30 ""<input name=\""style\""> in""")
+        Dim choosing As Process = Nothing, ticks As Integer = 0
+        Dim wait As New Timer With {.Interval = 50}
+        AddHandler wait.Tick, Sub()
+                                  ticks += 1
+                                  If choosing Is Nothing AndAlso typing.HasExited AndAlso tb.Text.EndsWith(" in") Then choosing = Process.Start("xdotool", "key Down Return")
+                                  If tb.Text.EndsWith("html") OrElse ticks > 200 Then wait.Stop() : Application.ExitThread()
+                              End Sub
+        wait.Start()
+        Application.Run()
+        Assert.Equal("<input name=""style""> index.html", tb.Text)
     End Sub
 
     <Fact>
@@ -166,11 +187,16 @@ Public Class JobsCTests
     Public Sub LogcatScrollsToTheEndAndClears()
         NewIdeProject()
         Dim log = Ide().Logcat
+        ' Each line ends with two line breaks, as the export's do, and the log follows them.
         For i = 1 To 3
-            Invoke("Log", "line " & i & vbLf, New TextStyle(Brushes.Black, Nothing, FontStyle.Regular))
+            Invoke("Log", "line " & i & vbLf & vbLf, New TextStyle(Brushes.Black, Nothing, FontStyle.Regular))
+            Assert.Equal(log.TextLength, log.SelectionStart)
         Next
-        Assert.Equal("line 1" & vbLf & "line 2" & vbLf & "line 3" & vbLf, log.Text)
+        Assert.Equal("line 1" & vbLf & vbLf & "line 2" & vbLf & vbLf & "line 3" & vbLf & vbLf, log.Text)
+        ' A caret the user moved up stays where it is.
         log.Select(0, 0)
+        Invoke("Log", "line 4" & vbLf & vbLf, New TextStyle(Brushes.Black, Nothing, FontStyle.Regular))
+        Assert.Equal(0, log.SelectionStart)
         Handler(Ide(), "BtnScrollLogcat_Click")
         Assert.Equal(log.TextLength, log.SelectionStart)
         Handler(Ide(), "BtnClearLogcat_Click")

@@ -45,11 +45,12 @@ Public Class SoftwareManager
 
     Public Function IsFontInstalled(ByVal FontName As String) As Boolean
         Try
-            ' The constructor throws when no such family is installed, so success means the font
-            ' exists.
+            ' The constructor throws when no such family is installed (Windows) or falls back to a
+            ' default family (Mono), so the font exists when the family it gives bears the name.
             Dim FontTest As New FontFamily(FontName)
+            Dim installed As Boolean = String.Equals(FontTest.Name, FontName, StringComparison.OrdinalIgnoreCase)
             FontTest.Dispose()
-            Return True
+            Return installed
         Catch
             Return False
         End Try

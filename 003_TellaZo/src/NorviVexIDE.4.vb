@@ -511,13 +511,15 @@ Partial Public Class StarlyCodeIDE
         Dim newNode As TreeNode
         Dim fileName = Path.GetFileName(sourcePath)
         Dim fileExt = Path.GetExtension(fileName)
-        Dim rootDir As String = ExplorerTreeView.SelectedNode.FullPath
+        ' With nothing selected, the file goes into the project's root.
+        Dim selectedNode As TreeNode = If(ExplorerTreeView.SelectedNode, ExplorerTreeView.Nodes(0))
+        Dim rootDir As String = selectedNode.FullPath
 
         If Path.HasExtension(rootDir) Then
             rootDir = Path.GetDirectoryName(rootDir)
-            newNode = ExplorerTreeView.SelectedNode.Parent
+            newNode = selectedNode.Parent
         Else
-            newNode = ExplorerTreeView.SelectedNode
+            newNode = selectedNode
         End If
 
         Dim fileDir = Path.Combine(ProjectPaths.Paths.Directory, rootDir)

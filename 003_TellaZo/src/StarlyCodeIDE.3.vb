@@ -203,6 +203,7 @@ Partial Public Class StarlyCodeIDE
         Logcat.BeginUpdate()
         Logcat.Selection.BeginUpdate()
         Dim userSelection As StarlyIDEtoolsNS.Range = Logcat.Selection.Clone()
+        Dim linesBefore As Integer = Logcat.LinesCount
 
         ' Place takes a column and then a line. The last line's length on the last line index is
         ' the end of the text. An empty log starts at 0,0.
@@ -210,8 +211,8 @@ Partial Public Class StarlyCodeIDE
         Logcat.InsertText(textLog, styleLog)
 
         ' The user's selection is kept if they selected text or moved the caret above the last two
-        ' lines. Otherwise the log follows the newly appended text.
-        If Not userSelection.IsEmpty OrElse userSelection.Start.iLine < Logcat.LinesCount - 2 Then
+        ' lines before this text. Otherwise the log follows the newly appended text.
+        If Not userSelection.IsEmpty OrElse userSelection.Start.iLine < linesBefore - 2 Then
             Logcat.Selection.Start = userSelection.Start
             Logcat.Selection.End = userSelection.End
         Else
@@ -557,7 +558,7 @@ Partial Public Class StarlyCodeIDE
                 ' path.
                 Dim fullPath As String = Path.Combine(Project.ProjectPaths.Paths.Directory, pathInTree)
 
-                My.Computer.Clipboard.SetText(fullPath)
+                My.Computer.Clipboard.SetText(fullPath.Replace("\"c, Path.DirectorySeparatorChar))
             Else
                 Throw New Exception(AppResources.error_project_info)
             End If

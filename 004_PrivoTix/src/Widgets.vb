@@ -104,7 +104,10 @@ Namespace Widgets
                 Dim line As String = editor.Text.Split(ControlChars.Lf)(place.iLine)
                 Dim x As Integer = TextRenderer.MeasureText(line.Substring(0, Math.Min(place.iChar, line.Length)), editor.Font).Width + editor.LeftPadding
                 Dim y As Integer = Math.Min((place.iLine + 1) * editor.Font.Height, editor.ClientSize.Height - editor.Font.Height)
-                popup.Show(editor, New Point(Math.Min(x, editor.ClientSize.Width - 20), y))
+                ' Shown as a plain window: Show would hand it the keyboard under Mono, and typing goes on
+                ' in the editor.
+                popup.Location = editor.PointToScreen(New Point(Math.Min(x, editor.ClientSize.Width - 20), y))
+                popup.Visible = True
                 popup.Items(0).Select()
             End Sub
 

@@ -212,12 +212,19 @@ Public Class StarlyIDEtools : Inherits RichTextBox : Implements ComponentModel.I
         [Select](i, 0)
     End Sub
 
+    ''' <summary>Inserts the clipboard's text at the selection, as plain text.</summary>
+    Public Shadows Sub Paste()
+        SelectedText = Clipboard.GetText()
+    End Sub
+
     Protected Overrides Function ProcessCmdKey(ByRef msg As Message, keyData As Keys) As Boolean
         Select Case keyData
             Case Keys.Control Or Keys.Z
                 Undo()
             Case Keys.Control Or Keys.Y, Keys.Control Or Keys.Shift Or Keys.Z
                 Redo()
+            Case Keys.Control Or Keys.V
+                Paste()
             Case Else
                 Return MyBase.ProcessCmdKey(msg, keyData)
         End Select
