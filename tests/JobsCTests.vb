@@ -87,6 +87,13 @@ Public Class JobsCTests
         Assert.Equal("abc", tb.Text)
         Tick()
         Assert.False(Ide().UndoMenu1.Enabled)
+        ' With no tab open, go to line (menu or status bar), quick search and quick replace do nothing.
+        tb.IsChanged = False
+        Handler(Ide(), "CloseAllCtxTabs_Click")
+        Ide().LineColumnBtStrip1.PerformClick()
+        Handler(Ide(), "QuickSearchMenu1_Click")
+        Handler(Ide(), "QuickReplaceMenu1_Click")
+        Assert.Null(Ide().CurrentTB)
     End Sub
 
     <Fact>

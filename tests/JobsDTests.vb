@@ -122,6 +122,16 @@ Public Class JobsDTests
         Assert.True(Ide().ExportMenu1.Enabled)
         Assert.Equal(0, Ide().ProgressBarBtStrip1.Value)
 
+        ' A file where the exported folder would go stops the export with its error.
+        Dim target As String = Path.Combine(Path.GetDirectoryName(dir), "out")
+        Directory.CreateDirectory(target)
+        File.WriteAllText(Path.Combine(target, "Site"), "")
+        Ide().Logcat.Text = ""
+        Export(target, 15)
+        Assert.Contains(AppResources.error_export_comp_failed, Ide().Logcat.Text)
+        Assert.True(Ide().ExportMenu1.Enabled)
+        Assert.Equal(0, Ide().ProgressBarBtStrip1.Value)
+
         File.WriteAllText(Path.Combine(dir, "Site.scsln"), "#scs-data")
         Export(Path.GetDirectoryName(dir), 5)
         Assert.Contains(AppResources.error_export_solution_corrupted, Ide().Logcat.Text)

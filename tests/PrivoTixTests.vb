@@ -50,6 +50,11 @@ Public Class PrivoTixTests
         Assert.Equal({"style", "index.html"}, tree.Nodes(0).Nodes.Cast(Of TreeNode).Select(Function(n) n.Text))
         Assert.Equal({"style"}, IntelliSense.directories)
         Assert.Equal({"index.html"}, IntelliSense.documents)
+
+        ' An entry under another root starts a tree of its own.
+        File.WriteAllText(sPath, File.ReadAllText(sPath).Replace("#end project-folders", "folder:['Other\img']" & Environment.NewLine & "#end project-folders"))
+        Services.SearchSolution(sPath, tree)
+        Assert.Equal({"Demo", "Other"}, tree.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text))
     End Sub
 
     <Fact>
@@ -105,14 +110,19 @@ Public Class PrivoTixTests
         File.WriteAllText(sPath, good.Replace("#project-options", ""))
         Assert.Equal(PrivoTix.My.Resources.AppResources.error_solution_alterated, Assert.Throws(Of Exception)(Sub() Services.SearchSolution(sPath, tree)).Message)
 
-        File.WriteAllText(sPath, good.Replace("""" & current & """", """999.0.0"""))
-        Assert.Contains("999.0.0", Assert.Throws(Of Exception)(Sub() Services.SearchSolution(sPath, tree)).Message)
+        ' Versions are compared part by part: a later minor with fewer digits is newer.
+        For Each newer In {"999.0.0", runner.Major & "." & (runner.Minor + 1)}
+            File.WriteAllText(sPath, good.Replace("""" & current & """", """" & newer & """"))
+            Assert.Contains(newer, Assert.Throws(Of Exception)(Sub() Services.SearchSolution(sPath, tree)).Message)
+        Next
 
-        ' -1 is below any running version, 0 included.
-        File.WriteAllText(sPath, good.Replace("""" & current & """", """-1""").Replace("""1.1""", """0.9"""))
-        Services.SearchSolution(sPath, tree)
-        Assert.Equal(good, File.ReadAllText(sPath))
-        Assert.Equal(current, ProjectPaths.Paths.SCSVersion)
+        ' -1 is below any running version, and so is an earlier major with more digits.
+        For Each older In {"-1", (runner.Major - 1) & ".99.99"}
+            File.WriteAllText(sPath, good.Replace("""" & current & """", """" & older & """").Replace("""1.1""", """0.9"""))
+            Services.SearchSolution(sPath, tree)
+            Assert.Equal(good, File.ReadAllText(sPath))
+            Assert.Equal(current, ProjectPaths.Paths.SCSVersion)
+        Next
     End Sub
 
     <Fact>

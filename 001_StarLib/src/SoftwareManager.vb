@@ -18,6 +18,9 @@ Public Class SoftwareManager
                 fileIcon.Attributes = fileIcon.Attributes Or FileAttributes.Hidden
 
                 Dim desktopIni As String = Path.Combine(folder, "Desktop.ini")
+                ' A Desktop.ini written before is hidden and system, and such a file cannot be
+                ' overwritten, so its attributes are cleared first.
+                If File.Exists(desktopIni) Then File.SetAttributes(desktopIni, FileAttributes.Normal)
                 ' An empty tip leaves out the InfoTip line instead of writing an empty value.
                 If (tip <> "") Then
                     Dim iniContent As String() = {"[.ShellClassInfo]", "IconFile=Icon.ico", "IconIndex=0", "InfoTip=" & tip}

@@ -18,7 +18,7 @@ Public Class MainStart
             ' set the drop shadow flag for automatically drawing
             ' a drop shadow around the form
             Dim cp As CreateParams = MyBase.CreateParams
-            cp.ClassStyle = DropShadow
+            cp.ClassStyle = cp.ClassStyle Or DropShadow
             Return cp
         End Get
     End Property
@@ -36,8 +36,13 @@ Public Class MainStart
 
         'calling the API CreateRoundRectRgn we will set 
         'rounded corners to our form
-        Me.Region = Region.FromHrgn(CreateRoundRectRgn(0, 0, Me.Width, Me.Height, 20, 20))
+        ' FromHrgn copies the region, so the handle is deleted once it is copied.
+        Dim roundRegion As IntPtr = CreateRoundRectRgn(0, 0, Me.Width, Me.Height, 20, 20)
+        Me.Region = Region.FromHrgn(roundRegion)
+        DeleteObject(roundRegion)
     End Sub
+
+    Private Declare Function DeleteObject Lib "Gdi32.dll" (ByVal hObject As IntPtr) As Boolean
 
     Private Declare Function CreateRoundRectRgn Lib "Gdi32.dll" (
         ByVal nLeftRect As Integer,
@@ -183,20 +188,19 @@ Public Class MainStart
         Try
             Manager.Project.ProjectPaths.Paths.SetPath(path, False)
 
-            Settings.UpdateRecentProjects(System.IO.Path.Combine(Manager.Project.ProjectPaths.Paths.FullPath, Manager.Project.ProjectPaths.Paths.SolutionName & ".scsln"))
-
             If Manager.Project.ProjectPaths.isProjectOk Then
+                Settings.UpdateRecentProjects(System.IO.Path.Combine(Manager.Project.ProjectPaths.Paths.FullPath, Manager.Project.ProjectPaths.Paths.SolutionName & ".scsln"))
                 StarlyCodeIDE.CloseAllTabs()
                 StarlyCodeIDE.StatusBtStrip1.Text = "Ready"
                 StarlyCodeIDE.SetTitle(Manager.Project.ProjectPaths.Paths.FileName & " - StarlyCode Studio")
                 TopMost = False
                 StarlyCodeIDE.Visible = True
             Else
-                Throw New Exception()
+                Throw New Exception(My.Resources.AppResources.error_project_info)
             End If
         Catch ex As Exception
-            ' Every failure reaches the caller as a plain Exception without the original message.
-            Throw New Exception()
+            ' The failure reaches the caller as it was, with its own message.
+            Throw
         End Try
     End Sub
 

@@ -250,8 +250,11 @@ Public Class NewProject
         'Create an instance of the StreamWriter class and pass the file path
 
         writeText = File.CreateText(sheet)
-        writeText.Write(nSheet)
-        writeText.Close()
+        Try
+            writeText.Write(nSheet)
+        Finally
+            writeText.Close()
+        End Try
         ' Old tabs are closed before the IDE is reset and the new page is opened.
         StarlyCodeIDE.CloseAllTabs()
 

@@ -106,9 +106,8 @@ Partial Public Class StarlyCodeIDE
                 Project.Services.SearchSolution(strResult, ExplorerTreeView)
                 ProjectPaths.Paths.SetPath(projectDir, False)
 
-                SettingsManager.Settings.UpdateRecentProjects(Path.Combine(ProjectPaths.Paths.FullPath, ProjectPaths.Paths.SolutionName & ".scsln").ToString)
-
                 If ProjectPaths.isProjectOk Then
+                    SettingsManager.Settings.UpdateRecentProjects(Path.Combine(ProjectPaths.Paths.FullPath, ProjectPaths.Paths.SolutionName & ".scsln").ToString)
                     LoadResources(projectDir)
                     SetTitle(ProjectPaths.Paths.FileName & " - " & "NorviVex Studio")
                     SetEditorLang()
@@ -187,9 +186,8 @@ Partial Public Class StarlyCodeIDE
             Project.Services.SearchSolution(sPath, ExplorerTreeView)
             ProjectPaths.Paths.SetPath(projectDir, False)
 
-            SettingsManager.Settings.UpdateRecentProjects(Path.Combine(ProjectPaths.Paths.FullPath, ProjectPaths.Paths.SolutionName & ".scsln").ToString)
-
             If ProjectPaths.isProjectOk Then
+                SettingsManager.Settings.UpdateRecentProjects(Path.Combine(ProjectPaths.Paths.FullPath, ProjectPaths.Paths.SolutionName & ".scsln").ToString)
                 LoadResources(projectDir)
                 SetTitle(ProjectPaths.Paths.FileName & " - " & "NorviVex Studio")
                 SetEditorLang()
@@ -330,15 +328,15 @@ Partial Public Class StarlyCodeIDE
 #Region "Logica_edit"
 
     Private Sub GoToMenu1_Click(sender As Object, e As EventArgs) Handles GoToMenu1.Click, LineColumnBtStrip1.Click
-        CurrentTB.ShowGoToDialog()
+        CurrentTB?.ShowGoToDialog()
     End Sub
 
     Private Sub QuickSearchMenu1_Click(sender As Object, e As EventArgs) Handles QuickSearchMenu1.Click
-        CurrentTB.ShowFindDialog()
+        CurrentTB?.ShowFindDialog()
     End Sub
 
     Private Sub QuickReplaceMenu1_Click(sender As Object, e As EventArgs) Handles QuickReplaceMenu1.Click
-        CurrentTB.ShowReplaceDialog()
+        CurrentTB?.ShowReplaceDialog()
     End Sub
 
     Private Sub UndoMenu1_Click(sender As Object, e As EventArgs) Handles UndoMenu1.Click, UndoCtxEdit.Click

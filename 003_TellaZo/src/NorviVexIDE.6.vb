@@ -29,7 +29,7 @@ Partial Public Class StarlyCodeIDE
                     'these cases select TABS to be opened (supported only)
                     Dim TreePath As String = ExplorerTreeView.SelectedNode.FullPath
                     Dim NameWithExt As String = Path.GetFileName(TreePath)
-                    Dim Ext As String = Path.GetExtension(NameWithExt)
+                    Dim Ext As String = Path.GetExtension(NameWithExt).ToLower
 
                     'path of the file
                     Dim SelectedFullPath As String = Path.Combine(ProjectPaths.Paths.Directory, TreePath)
@@ -38,9 +38,8 @@ Partial Public Class StarlyCodeIDE
                     If Not Ext = String.Empty Then
                         Select Case Ext
                             ' Path.GetExtension returns the whole name for dot-files, so
-                            ' ".htaccess" and ".gitignore" yield themselves and match here. An
-                            ' extension in another case, such as ".HTML", does not match these
-                            ' literals as written.
+                            ' ".htaccess" and ".gitignore" yield themselves and match here. The
+                            ' extension is in lower case, so ".HTML" matches ".html".
                             Case ".html", ".htm", ".css", ".js", ".php", ".xml", ".txt", ".rtf", ".svg", ".htaccess", ".gitattributes", ".gitignore", ".cs", ".vb", ".scres"
                                 'SelectedFullPath
                                 If Not System.IO.File.Exists(SelectedFullPath) Then
@@ -250,9 +249,8 @@ Partial Public Class StarlyCodeIDE
 
         'folder 
         Try
-            ' File or folder is judged only by the old path's extension. A folder whose name
-            ' contains a dot takes the file branch.
-            If Path.GetExtension(resPath) = String.Empty Then
+            ' A path with no extension, or a folder on disk whose name contains a dot, is a folder.
+            If Path.GetExtension(resPath) = String.Empty OrElse Directory.Exists(resPath) Then
                 'is a folder
                 SetupResources(resPath, newResPath, True, treePath, newPath)
             Else

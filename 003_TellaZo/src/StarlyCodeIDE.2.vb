@@ -148,6 +148,7 @@ Partial Public Class StarlyCodeIDE
                 SetEditControls(False)
 
                 RunReleaseMenu1.Enabled = False
+                RunReleaseCtxNotify.Enabled = False
 
                 LineColumnBtStrip1.Text = "0:0"
 

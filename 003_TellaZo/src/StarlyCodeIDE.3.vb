@@ -53,7 +53,17 @@ Partial Public Class StarlyCodeIDE
                 Log(GetBasicLogText() & " " & AppResources.info_export_creating_folder &
                     Environment.NewLine & Environment.NewLine, infoStyle)
 
-                If Not Directory.Exists(exportPath) Then My.Computer.FileSystem.CreateDirectory(exportPath)
+                Try
+                    If Not Directory.Exists(exportPath) Then My.Computer.FileSystem.CreateDirectory(exportPath)
+                Catch ex As Exception
+                    ' A folder that cannot be made stops the export as the later steps' failures do.
+                    ExportProjectSetEnabled(False)
+                    Log(GetBasicLogText() & " " & AppResources.error_code & " " & ex.Message &
+                        Environment.NewLine & Environment.NewLine & AppResources.error_export_comp_failed &
+                        Environment.NewLine & Environment.NewLine, errorStyle)
+                    ResetProgressBarBtStrip1()
+                    Exit Sub
+                End Try
 
                 TimerExportProject.Enabled = True
             End If
@@ -477,8 +487,9 @@ Partial Public Class StarlyCodeIDE
                         Dim extFile As String = Path.GetExtension(fileName)
                         Dim fullPath As String = Path.Combine(Project.ProjectPaths.Paths.Directory, pathInTree)
 
-                        ' A tree path with no extension is treated as a folder.
-                        If extFile = String.Empty Then
+                        ' A tree path with no extension, or a folder on disk whose name contains a
+                        ' dot, is treated as a folder.
+                        If extFile = String.Empty OrElse Directory.Exists(fullPath) Then
                             If Project.Services.AskForDeleteFolder(fileName) Then
                                 If Directory.Exists(fullPath) Then
                                     ' Tabs open on files listed under this folder are closed

@@ -289,13 +289,13 @@ Public Class Manager
                 ' A language without activities matches nothing, so no other file's list is kept.
                 Dim activitiesPattern As String = "(?!)"
                 Select Case lang
-                    Case HTML, HTA
+                    Case HTML, HTA, XML
                         activitiesPattern = "<!--((?i)add|change|delete|hack|improve|undone|todo):(.+?)-->"
                     Case CSS
                         activitiesPattern = "\/\*((?i)add|change|delete|hack|improve|undone|todo):(.+?)\*\/"
                     Case JS, SCRES, CSHARP
                         activitiesPattern = "\/\/((?i)add|change|delete|hack|improve|undone|todo):(.+)"
-                    Case PHP, XML
+                    Case PHP
                         activitiesPattern = "#((?i)add|change|delete|hack|improve|undone|todo):(.+)"
                     Case VBS, VB
                         activitiesPattern = "'((?i)add|change|delete|hack|improve|undone|todo):(.+)"
@@ -308,7 +308,7 @@ Public Class Manager
 
             Public Shared Function SetActivityItem(ByVal item As String, ByVal lang As sty) As String
                 Select Case lang
-                    Case HTML, HTA
+                    Case HTML, HTA, XML
                         item = item.Substring(4)
                         item = item.Substring(0, item.Length - 3)
                     Case CSS
@@ -316,7 +316,7 @@ Public Class Manager
                         item = item.Substring(0, item.Length - 2)
                     Case JS, SCRES, CSHARP
                         item = item.Substring(2)
-                    Case PHP, XML, VBS, VB
+                    Case PHP, VBS, VB
                         item = item.Substring(1)
                 End Select
                 item = item.Replace(Environment.NewLine, "")
@@ -412,21 +412,20 @@ Public Class Manager
                 Else
                     Throw New Exception(error_solution_alterated)
                 End If
-                Dim oldVerInt As Integer
-                ' Dots are removed and the digits are read as one integer, so a stored "1.3.0"
-                ' becomes 130. An unparseable value leaves oldVerInt at 0, which counts as older
-                ' than any running version above 0.
-                Int32.TryParse(scsVersion.Replace(".", ""), oldVerInt)
-                Dim curVerInt As Integer
-                ' The running version is flattened the same way: Major, Minor and Build joined
-                ' with no separator, so 1.4.2 becomes 142. If there is no entry assembly the
-                ' string is empty, the parse fails and curVerInt stays 0.
-                Int32.TryParse(Reflection.Assembly.GetEntryAssembly()?.GetName().Version.Major.ToString & Reflection.Assembly.GetEntryAssembly()?.GetName().Version.Minor.ToString & Reflection.Assembly.GetEntryAssembly()?.GetName().Version.Build.ToString, curVerInt)
+                Dim oldVer As Version = Nothing
+                ' Versions are compared part by part, so a stored "1.10.0" is newer than 1.9.2.
+                ' An unparseable value counts as 0.0, older than any running version above it.
+                If Not Version.TryParse(scsVersion, oldVer) Then oldVer = New Version()
+                Dim curVer As New Version()
+                ' The running version is the entry assembly's Major.Minor.Build. If there is no
+                ' entry assembly it is 0.0.
+                Dim entryVer As Version = Reflection.Assembly.GetEntryAssembly()?.GetName().Version
+                If entryVer IsNot Nothing Then curVer = New Version(entryVer.Major, entryVer.Minor, entryVer.Build)
                 ' A solution saved by a newer build is refused. Only an older one is rewritten
                 ' below.
-                If oldVerInt > curVerInt Then
+                If oldVer > curVer Then
                     Throw New Exception(notice_project_modified_higher_version.Replace("%version%", scsVersion))
-                ElseIf curVerInt > oldVerInt Then
+                ElseIf curVer > oldVer Then
                     ' Only the version value inside each matched entry is swapped, so the key and
                     ' its quoting are kept. For example, "1.3.0" becomes "1.4.2", and the script
                     ' language version becomes defaultSSLVersion. The file is written before
@@ -516,6 +515,7 @@ Public Class Manager
                 Dim accumulatedPath As String
                 For Each path As String In paths
                     accumulatedPath = String.Empty
+                    previousNode = Nothing
                     For Each segment As String In path.Split(pathSeparator)
                         accumulatedPath &= segment & pathSeparator
                         Dim foundNodes() As TreeNode = treeView.Nodes.Find(accumulatedPath, searchAllChildren:=True)
@@ -736,9 +736,8 @@ Public Class Manager
             End Sub
 
             Public Shared Function isSupportedTab(ByVal fileExtension As String) As Boolean
-                ' This is a substring test on the joined list. An empty extension, or a fragment
-                ' such as ".ht" or ".c", also returns True. Case must match.
-                Return ".html.htm.css.js.php.xml.txt.rtf.svg.htaccess.gitattributes.gitignore.cs.vb.scres".Contains(fileExtension)
+                ' The extension must be one of the list, in any case.
+                Return {".html", ".htm", ".css", ".js", ".php", ".xml", ".txt", ".rtf", ".svg", ".htaccess", ".gitattributes", ".gitignore", ".cs", ".vb", ".scres"}.Contains(fileExtension.ToLower)
             End Function
 
             ''' <summary>

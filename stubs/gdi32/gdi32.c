@@ -1,9 +1,11 @@
-/* Stand-in for Gdi32.dll's CreateRoundRectRgn under Mono: a libgdiplus region, which Region.FromHrgn takes. */
+/* Stand-in for Gdi32.dll's CreateRoundRectRgn and DeleteObject under Mono: a libgdiplus region, which
+   Region.FromHrgn copies, and its deletion. */
 #include <dlfcn.h>
+
+static void *gdip;
 
 void *CreateRoundRectRgn(int x1, int y1, int x2, int y2, int w, int h)
 {
-    static void *gdip;
     void *path = 0, *rgn = 0;
     if (!gdip && !(gdip = dlopen("libgdiplus.so.0", RTLD_LAZY)))
         return 0;
@@ -23,4 +25,10 @@ void *CreateRoundRectRgn(int x1, int y1, int x2, int y2, int w, int h)
     createRegion(path, &rgn);
     deletePath(path);
     return rgn;
+}
+
+int DeleteObject(void *rgn)
+{
+    int (*deleteRegion)(void *) = gdip ? dlsym(gdip, "GdipDeleteRegion") : 0;
+    return deleteRegion && rgn && !deleteRegion(rgn);
 }
