@@ -51,6 +51,12 @@ Public Class PrivoTixTests
         Assert.Equal({"style"}, IntelliSense.directories)
         Assert.Equal({"index.html"}, IntelliSense.documents)
 
+        ' A failed open puts the paths back, the solution's path too.
+        ProjectPaths.BackupPaths.SetBackupPaths()
+        ProjectPaths.Paths.SetPath(temp, False)
+        ProjectPaths.BackupPaths.SetPathsBack()
+        Assert.Equal(sPath, ProjectPaths.Paths.SolutionPath)
+
         ' An entry under another root starts a tree of its own.
         File.WriteAllText(sPath, File.ReadAllText(sPath).Replace("#end project-folders", "folder:['Other\img']" & Environment.NewLine & "#end project-folders"))
         Services.SearchSolution(sPath, tree)

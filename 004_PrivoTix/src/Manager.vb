@@ -185,16 +185,18 @@ Public Class Manager
                 Public Shared FileName As String
                 Public Shared FullPath As String
                 Public Shared SolutionName As String
+                Public Shared SolutionPath As String
 
                 ''' <summary>
-                ''' SolutionPath is not part of the snapshot, so SetPathsBack leaves it unchanged
-                ''' until SetPath runs again.
+                ''' SolutionPath is part of the snapshot too, so after a failed open the previous
+                ''' project is still found and saved.
                 ''' </summary>
                 Public Shared Sub SetBackupPaths()
                     Directory = Paths.Directory
                     FileName = Paths.FileName
                     FullPath = Paths.FullPath
                     SolutionName = Paths.SolutionName
+                    SolutionPath = Paths.SolutionPath
                 End Sub
 
                 Public Shared Sub SetPathsBack()
@@ -202,6 +204,7 @@ Public Class Manager
                     Paths.FileName = FileName
                     Paths.FullPath = FullPath
                     Paths.SolutionName = SolutionName
+                    Paths.SolutionPath = SolutionPath
                 End Sub
             End Class
         End Class
