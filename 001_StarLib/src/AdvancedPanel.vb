@@ -15,8 +15,8 @@ Public Class AdvancedPanel : Inherits Panel
     Private colorLeaveValue As Color = Color.FromArgb(255, 250, 250, 250)
 
     Sub New()
-        ' Same 250 grey as the ColorLeave default, so the panel starts in its leave colour.
-        Me.BackColor = Color.FromArgb(255, 250, 250, 250)
+        ' The panel starts in its leave colour.
+        Me.BackColor = colorLeaveValue
         Me.BorderStyle = BorderStyle.None
         Me.Size = New Size(200, 28)
     End Sub

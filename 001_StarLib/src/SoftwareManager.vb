@@ -6,10 +6,10 @@ Public Class SoftwareManager
     Private Sub SetFolderIcon(folder As String, ico As System.Drawing.Icon, Optional tip As String = "")
         If Directory.Exists(folder) Then
             Try
-                Dim iconPath As String = IO.Path.Combine(folder, "Icon.ico")
+                Dim iconPath As String = Path.Combine(folder, "Icon.ico")
                 ' An existing Icon.ico is kept, so a different icon passed later is never written
                 ' there.
-                If (Not IO.File.Exists(iconPath)) Then
+                If (Not File.Exists(iconPath)) Then
                     Using fs As New FileStream(iconPath, FileMode.Create)
                         ico.Save(fs)
                     End Using
@@ -41,7 +41,7 @@ Public Class SoftwareManager
                 End If
             Catch ex As Exception
                 ' Failures are shown, not rethrown; steps already done stay in place.
-                MessageBox.Show(ex.Message.ToString)
+                MessageBox.Show(ex.Message)
             End Try
         End If
     End Sub
