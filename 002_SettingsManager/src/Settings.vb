@@ -195,12 +195,8 @@ Public Class Settings
             'Get Matched string
             Dim matchedString As String = matches(0).Value
 
-            'Create resulting string
-            'Remove key and remove value begin and end
-            Dim strResult As String = Regex.Replace(Regex.Replace(matchedString, propBegin, String.Empty), propEnd, String.Empty)
-
-            'Return String
-            Return strResult
+            'Remove key and remove value begin and end, and return the string
+            Return Regex.Replace(Regex.Replace(matchedString, propBegin, String.Empty), propEnd, String.Empty)
         Else
             ' A key with no *key:value; entry is reported with the altered-file message instead of
             ' a default value.
@@ -245,12 +241,8 @@ Public Class Settings
             'Get Matched string
             Dim matchedString As String = matches(0).Value
 
-            'Create resulting boolean
-            'Remove key and remove value begin and end
-            Dim boolResult As Boolean = Convert.ToBoolean(Regex.Replace(Regex.Replace(matchedString, propBegin, String.Empty), propEnd, String.Empty))
-
-            'Return boolean
-            Return boolResult
+            'Remove key and remove value begin and end, and return the boolean
+            Return Convert.ToBoolean(Regex.Replace(Regex.Replace(matchedString, propBegin, String.Empty), propEnd, String.Empty))
         Else
             Throw New Exception(AppResources.error_solution_alterated)
         End If
@@ -292,12 +284,8 @@ Public Class Settings
             'Get Matched string
             Dim matchedString As String = matches(0).Value
 
-            'Create resulting string
-            'Remove key and remove value begin and end
-            Dim intResult As Integer = Convert.ToInt32(Regex.Replace(Regex.Replace(matchedString, propBegin, String.Empty), propEnd, String.Empty))
-
-            'Return string
-            Return intResult
+            'Remove key and remove value begin and end, and return the integer
+            Return Convert.ToInt32(Regex.Replace(Regex.Replace(matchedString, propBegin, String.Empty), propEnd, String.Empty))
         Else
             Throw New Exception(AppResources.error_solution_alterated)
         End If
@@ -409,7 +397,7 @@ Public Class Settings
         Dim fileText As String = File.ReadAllText(settingsPath)
 
         'Expression to fix and delete empty lines
-        Dim worExpr As Regex
+        Dim sectionRegex As Regex
 
         Try
             ' [^#]*? keeps each match inside one section. A section whose body contains a '#' does
@@ -418,10 +406,10 @@ Public Class Settings
                                           "#(settings)[^#]*?#(end settings)",
                                           "#(recent-projects)[^#]*?#(end recent-projects)",
                                             "#(ide-options)[^#]*?#(end ide-options)"}
-                worExpr = New Regex(item, RegexOptions.IgnoreCase Or RegexOptions.ExplicitCapture Or RegexOptions.Compiled)
-                For Each arguments As Match In worExpr.Matches(fileText)
+                sectionRegex = New Regex(item, RegexOptions.IgnoreCase Or RegexOptions.ExplicitCapture Or RegexOptions.Compiled)
+                For Each section As Match In sectionRegex.Matches(fileText)
                     'Construct sections found with empties
-                    Dim checkStr As String = arguments.Value
+                    Dim checkStr As String = section.Value
 
                     'Fix empty lines
                     Dim fixRegex As String = "[\r\n]{2,}"
@@ -720,7 +708,6 @@ Public Class Settings
             ' does not count as taken just because Layout10 exists.
             If Not OptionsText.Contains("saved-lay:['" & SavedLayNumbered & "'") Then
                 'The name is not present yet, so exit the loop
-                SavedLayNumbered = SavedLayName & SavNumb.ToString
                 Exit Do
             End If
 
@@ -768,9 +755,9 @@ Public Class Settings
                 Dim matchedString As String = matches(0).Value
 
                 'Create resulting string 
-                Dim result2 As String = matchedString.Replace("saved-lay:['", String.Empty).Replace("', with:", String.Empty)
+                Dim layName As String = matchedString.Replace("saved-lay:['", String.Empty).Replace("', with:", String.Empty)
                 'Add name to result
-                result.Add(result2)
+                result.Add(layName)
             Else
                 '  Saved lay definition is not present so the saved lay can not be readed and must be removed
 
