@@ -67,8 +67,7 @@ Public Class MainStart
             ' The timer stays off so no tick can open a project after the form closes.
             Timer1.Enabled = False
             MsgBox(My.Resources.AppResources.main_errordll, MsgBoxStyle.Critical, My.Resources.AppResources.app_name)
-            Dim _bsic As New ProcessStartInfo With {.FileName = My.Resources.AppResources.link_norvivex, .UseShellExecute = True}
-            ShellStart.Start(_bsic)
+            ShellStart.Start(New ProcessStartInfo With {.FileName = My.Resources.AppResources.link_norvivex, .UseShellExecute = True})
             Me.Close()
         Else
             Timer1.Enabled = True
@@ -89,8 +88,8 @@ Public Class MainStart
 
         ' Gives major.minor.build, e.g. 1.4.2. The revision is dropped.
         Dim currentVersion As String = My.Application.Info.Version.Major.ToString() & "." & My.Application.Info.Version.Minor.ToString() & "." & My.Application.Info.Version.Build.ToString()
-        Dim defaultSSDK As String = Manager.Project.ProjectPaths.Paths.defaultSSLVersion
-        Settings.CheckAndCreateSettingsFile(False, currentVersion, defaultSSDK)
+        Dim defaultSSLVersion As String = Manager.Project.ProjectPaths.Paths.defaultSSLVersion
+        Settings.CheckAndCreateSettingsFile(False, currentVersion, defaultSSLVersion)
     End Sub
 
     Private Sub VerifyCulture()
@@ -169,9 +168,9 @@ Public Class MainStart
 
             'Il path è **SEMPRE** il Path del progetto, nel caso in cui riceve il path della soluzione
             'effettua una ricerca invertita, quindi taglia l'ultima parte del path 
-            Dim directoryProject_ = System.IO.Path.GetDirectoryName(sPath)
+            Dim projectDirectory = System.IO.Path.GetDirectoryName(sPath)
 
-            LoadProject(directoryProject_)
+            LoadProject(projectDirectory)
         Catch ex As Exception
             ' Dropping TopMost keeps the start page from opening behind the splash.
             TopMost = False
