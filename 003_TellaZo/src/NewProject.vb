@@ -200,14 +200,14 @@ Public Class NewProject
     Private Sub CheckAndCreateSolution(rootDir As String, fullPath As String)
 
         ' A missing template file throws here and is reported by the Ok handler's message box.
-        Dim sslFIleContent As String = File.ReadAllText(My.Application.Info.DirectoryPath & "\Resx\Solutions.scres")
+        Dim sslFileContent As String = File.ReadAllText(My.Application.Info.DirectoryPath & "\Resx\Solutions.scres")
         Dim solutionName As String = TextBox1.Text
         Dim scslnFullPath As String = Path.Combine(fullPath, solutionName & ".scsln")
         Dim actualVersion As String = My.Application.Info.Version.Major.ToString & "." & My.Application.Info.Version.Minor.ToString & "." & My.Application.Info.Version.Build.ToString()
         Dim defaultSSLversion As String = Manager.Project.ProjectPaths.Paths.defaultSSLVersion
         Manager.Project.Services.CreateSolution(rootDir,
                                                   fullPath,
-                                                  sslFIleContent,
+                                                  sslFileContent,
                                                   actualVersion,
                                                   defaultSSLversion,
                                                   solutionName,
@@ -219,8 +219,7 @@ Public Class NewProject
 
     '##### Click on explore button
     Private Sub BtnExplore_Click(sender As Object, e As EventArgs) Handles BtnExplore.Click
-        Dim dir = FolderBrowserDialog1.ShowDialog()
-        If dir = DialogResult.OK Then
+        If FolderBrowserDialog1.ShowDialog() = DialogResult.OK Then
             TextBox2.Text = FolderBrowserDialog1.SelectedPath
         End If
     End Sub
@@ -245,13 +244,13 @@ Public Class NewProject
         Widgets.IntelliSense.Menu.UpdateAutocompleteMenu()
 
         'Write some basic code for basic html page
-        Dim nSheet As String = Manager.Project.Services.SetLanguageCode(My.Application.Info.DirectoryPath, ".html", Manager.Project.ProjectPaths.Paths.FileName, SettingsManager.Settings.UserName + " " + SettingsManager.Settings.UserSurname)
+        Dim sheetCode As String = Manager.Project.Services.SetLanguageCode(My.Application.Info.DirectoryPath, ".html", Manager.Project.ProjectPaths.Paths.FileName, SettingsManager.Settings.UserName + " " + SettingsManager.Settings.UserSurname)
 
         'Create an instance of the StreamWriter class and pass the file path
 
         writeText = File.CreateText(sheet)
         Try
-            writeText.Write(nSheet)
+            writeText.Write(sheetCode)
         Finally
             writeText.Close()
         End Try
