@@ -303,7 +303,7 @@ Public Class StartPage
 
             Dim fontBrush = New SolidBrush(If(isSelected, Color.White, Color.Gray))
 
-            g.DrawString(text, e.Font, fontBrush, CType(ListBox1.GetItemRectangle(index).Location, PointF))
+            g.DrawString(text, e.Font, fontBrush, ListBox1.GetItemRectangle(index).Location)
 
             'Dispose dei pennelli
             sourceBrush.Dispose()
@@ -324,7 +324,7 @@ Public Class StartPage
             Dim cellText As String = ListBox1.Items(index).ToString
             ' Keeps only the solution name for the tooltip, e.g. "C:\Web\Shop\Shop.scsln" gives
             ' "Shop: C:\Web\Shop\Shop.scsln".
-            Dim appName = System.IO.Path.GetFileName(cellText).Replace(".scsln", String.Empty)
+            Dim projectName = System.IO.Path.GetFileName(cellText).Replace(".scsln", String.Empty)
 
             'Visualizza Tooltip
             If hoverIndex <> index Then
@@ -333,7 +333,7 @@ Public Class StartPage
                     ' One tooltip covers the whole ListBox. It is switched off and on so the text
                     ' for the newly hovered row replaces the previous one.
                     ToolTip1.Active = False
-                    ToolTip1.SetToolTip(ListBox1, appName + ": " + cellText)
+                    ToolTip1.SetToolTip(ListBox1, projectName + ": " + cellText)
                     ToolTip1.Active = True
                 End If
             End If
