@@ -73,14 +73,14 @@ Public Class SetupPath
 
             'file templates for webserver
             Try
-                Dim webserver_dir As String = txtDir.Text
+                Dim webServerDir As String = txtDir.Text
                 ' load templates file path of WebServer
-                Dim templatesserverFolder As String = IO.Path.Combine(My.Application.Info.DirectoryPath, "Resx\Server\")
+                Dim serverTemplatesFolder As String = IO.Path.Combine(My.Application.Info.DirectoryPath, "Resx\Server\")
                 'create directory if does'not exists and add to string array files
-                Call PrivoTix.Widgets.ManageWebServer.CheckAndCreateFiles(webserver_dir, templatesserverFolder)
+                Call PrivoTix.Widgets.ManageWebServer.CheckAndCreateFiles(webServerDir, serverTemplatesFolder)
 
                 'set the setting file
-                Call SetLocalhostData(webserver_dir, txtPort.Text, txtAddress.Text)
+                Call SetLocalhostData(webServerDir, txtPort.Text, txtAddress.Text)
 
             Catch ex As Exception
                 ' If creating the files fails, nothing is saved and the dialog stays open.
