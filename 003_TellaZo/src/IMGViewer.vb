@@ -24,7 +24,7 @@ Public Class IMGViewer
 
     Private Sub IMGViewer_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         Try
-            If PictureBox1.Image Is Nothing = False Then
+            If PictureBox1.Image IsNot Nothing Then
                 ' The box lets go of the image before it is disposed, so nothing paints from it
                 ' afterwards.
                 PictureBox1.Image = Nothing
