@@ -1,21 +1,6 @@
 Imports PrivoTix.My.Resources.AppResources
 Imports StarlyIDEtoolsNS.Language
 Imports StarlyCode_tools
-Imports dig = System.IO.Directory
-Imports drw = System.Drawing
-Imports grx = System.Text.RegularExpressions
-Imports pth = System.IO.Path
-Imports rex = System.Text.RegularExpressions.Regex
-Imports srx = System.Runtime.InteropServices
-Imports sst = System.StringSplitOptions
-Imports ste = System.StringComparison
-Imports stm = System.IO.StreamWriter
-Imports stn = System.IO.StreamReader
-Imports sty = StarlyIDEtoolsNS.Language
-Imports stu = System.IO.StreamWriter
-Imports syt = System.Text
-Imports txt = System.Text
-Imports vfl = System.IO.File
 Public Class Manager
     Public Class Project
         Public Class Validator
@@ -41,14 +26,14 @@ Public Class Manager
                     Dim name As String
                     ' With checkFullName set, the extension test uses fullName instead of text.
                     If checkFullName Then
-                        name = pth.GetFileNameWithoutExtension(fullName)
+                        name = Path.GetFileNameWithoutExtension(fullName)
                     Else
-                        name = pth.GetFileNameWithoutExtension(text)
+                        name = Path.GetFileNameWithoutExtension(text)
                     End If
                     ' The last extension has already been removed, so any extension still left
                     ' means two or more dot parts. "jquery.min.js" leaves "jquery.min" and is
                     ' refused; "main.js" leaves "main" and passes.
-                    If pth.GetExtension(name) <> Nothing Then
+                    If Path.GetExtension(name) <> Nothing Then
                         Return False
                     End If
                     ' Text that is empty, or made only of dots and whitespace, is refused unless
@@ -101,12 +86,12 @@ Public Class Manager
             Public Shared Sub VerifyProject()
                 isProjectOk = True
                 Try
-                    If Not vfl.Exists(Paths.SolutionPath) Then
+                    If Not File.Exists(Paths.SolutionPath) Then
                         isProjectOk = False
                     End If
                     ' In VB a Nothing string equals String.Empty, so this check is skipped both
                     ' when no sheet is open and when FullPath was never set.
-                    If CurrentSheet.FullPath <> String.Empty AndAlso Not vfl.Exists(CurrentSheet.FullPath) Then
+                    If CurrentSheet.FullPath <> String.Empty AndAlso Not File.Exists(CurrentSheet.FullPath) Then
                         isProjectOk = False
                     End If
                 Catch ex As Exception
@@ -118,10 +103,10 @@ Public Class Manager
                 Dim result As MsgBoxResult = MsgBox(notice_ask_delete, MsgBoxStyle.YesNo, app_name)
                 If result = MsgBoxResult.Yes Then
                     Try
-                        If dig.Exists(Paths.FullPath) Then
+                        If Directory.Exists(Paths.FullPath) Then
                             ' Deletes the whole project folder recursively. Failures are only
                             ' logged.
-                            dig.Delete(Paths.FullPath, True)
+                            Directory.Delete(Paths.FullPath, True)
                         End If
                     Catch ex As Exception
                         Console.WriteLine(ex.Message)
@@ -144,9 +129,9 @@ Public Class Manager
                 ''' </summary>
                 Public Shared Sub SetPath(ByVal SelectedPath As String, ByVal IsNewProject As Boolean)
                     FullPath = SelectedPath
-                    Directory = pth.GetDirectoryName(FullPath)
-                    FileName = pth.GetFileName(FullPath)
-                    SolutionPath = pth.Combine(FullPath, SolutionName & ".scsln")
+                    Directory = Path.GetDirectoryName(FullPath)
+                    FileName = Path.GetFileName(FullPath)
+                    SolutionPath = Path.Combine(FullPath, SolutionName & ".scsln")
                     VerifyProject()
                 End Sub
                 Public Shared Sub SetSolutionData(ByVal scsVer As String, ByVal sslVer As String, ByVal sName As String)
@@ -166,10 +151,10 @@ Public Class Manager
                 Public Shared Tag As Object
                 Public Shared Sub SetCurrentSheet(ByVal path As String)
                     FullPath = path
-                    Name = pth.GetFileNameWithoutExtension(FullPath)
+                    Name = IO.Path.GetFileNameWithoutExtension(FullPath)
                     ' Extension and Language are lower case, while Name keeps its original case.
                     ' Language is the extension without its dot, for example "css".
-                    Extension = pth.GetExtension(FullPath).ToLower
+                    Extension = IO.Path.GetExtension(FullPath).ToLower
                     FullName = Name & Extension
                     ' Project D:\Sites\Demo with sheet D:\Sites\Demo\css\a.css gives /css/a.css.
                     ' Replace removes the project path wherever it occurs in the string, not only
@@ -210,7 +195,7 @@ Public Class Manager
         End Class
 
         Public Class Services
-            Public Shared ActivitiesList As grx.MatchCollection
+            Public Shared ActivitiesList As MatchCollection
 
 #Region "Messages"
 
@@ -304,12 +289,12 @@ Public Class Manager
                         activitiesPattern = "'((?i)add|change|delete|hack|improve|undone|todo):(.+)"
                 End Select
                 If Not String.IsNullOrEmpty(activitiesPattern) Then
-                    Dim reg As New rex(activitiesPattern)
+                    Dim reg As New Regex(activitiesPattern)
                     ActivitiesList = reg.Matches(code)
                 End If
             End Sub
 
-            Public Shared Function SetActivityItem(ByVal item As String, ByVal lang As sty) As String
+            Public Shared Function SetActivityItem(ByVal item As String, ByVal lang As StarlyIDEtoolsNS.Language) As String
                 Select Case lang
                     Case HTML, HTA, XML
                         item = item.Substring(4)
@@ -323,7 +308,7 @@ Public Class Manager
                         item = item.Substring(1)
                 End Select
                 item = item.Replace(Environment.NewLine, "")
-                item = rex.Replace(item, " {2,}", " ")
+                item = Regex.Replace(item, " {2,}", " ")
                 Return item
             End Function
 
@@ -337,11 +322,11 @@ Public Class Manager
                 Dim sheetCode As String
                 Select Case LangChoosen
                     Case ".html"
-                        sheetCode = vfl.ReadAllText(resxDir & "\index.html").Replace("%title%", SheetName).Replace("%author%", DataUserFullName)
+                        sheetCode = File.ReadAllText(resxDir & "\index.html").Replace("%title%", SheetName).Replace("%author%", DataUserFullName)
                     Case ".php"
-                        sheetCode = vfl.ReadAllText(resxDir & "\index.php")
+                        sheetCode = File.ReadAllText(resxDir & "\index.php")
                     Case ".css"
-                        sheetCode = vfl.ReadAllText(resxDir & "\style.css")
+                        sheetCode = File.ReadAllText(resxDir & "\style.css")
                     Case Else
                         sheetCode = String.Empty
                 End Select
@@ -364,24 +349,24 @@ Public Class Manager
             Public Shared Sub CreateSolution(ByVal rootDir As String, ByVal fullPath As String, ByVal sText As String, ByVal scsVersion As String,
                                              ByVal sslVersion As String, ByVal sName As String, ByVal sPath As String, ByVal indexName As String,
                                              ByVal treeView As AdvancedTreeView)
-                dig.CreateDirectory(fullPath)
-                dig.CreateDirectory(pth.Combine(fullPath, "style"))
+                Directory.CreateDirectory(fullPath)
+                Directory.CreateDirectory(Path.Combine(fullPath, "style"))
                 ' After the file is written, the solution is loaded through SearchSolution, so a
                 ' new solution passes the same checks as an opened one.
                 sText = sText.Replace("%scs_version%", scsVersion).Replace("%ssl_version%", sslVersion).Replace("%solution_name%", sName).Replace("%root_directory%", rootDir).Replace("%index_file%", indexName)
-                Dim sw As stu = vfl.CreateText(sPath)
+                Dim sw As StreamWriter = File.CreateText(sPath)
                 sw.Write(sText)
                 sw.Close()
                 SearchSolution(sPath, treeView)
             End Sub
 
             Public Shared Sub SearchSolution(ByVal sPath As String, ByVal treeView As AdvancedTreeView)
-                Dim content As String = vfl.ReadAllText(sPath)
+                Dim content As String = File.ReadAllText(sPath)
 
                 Dim scsVersion As String
                 Dim sslVersion As String
                 Dim solutionName As String
-                Dim lst As grx.MatchCollection
+                Dim lst As MatchCollection
                 ' These two patterns peel a matched entry down to its value. The first removes the
                 ' star, key, colon, optional space and opening quote; the second removes the
                 ' closing quote, optional space and semicolon. Example: *solution-name: "Demo";
@@ -392,26 +377,26 @@ Public Class Manager
                 ' An entry ends at its first semicolon, so a value cannot contain one. Only the
                 ' first match is used. A missing entry is treated as an altered file and stops the
                 ' load with an exception.
-                Dim findScsVersion As grx.Regex = New rex("\*(BraledorCode-Studio_version):(.+?);", grx.RegexOptions.IgnoreCase Or grx.RegexOptions.ExplicitCapture Or grx.RegexOptions.Compiled)
-                Dim scsVersionList As grx.MatchCollection = findScsVersion.Matches(content)
+                Dim findScsVersion As Regex = New Regex("\*(BraledorCode-Studio_version):(.+?);", RegexOptions.IgnoreCase Or RegexOptions.ExplicitCapture Or RegexOptions.Compiled)
+                Dim scsVersionList As MatchCollection = findScsVersion.Matches(content)
                 Dim oldScsVersion As String
                 If scsVersionList.Count > 0 Then
                     oldScsVersion = scsVersionList(0).Value
                     scsVersion = scsVersionList(0).Value
-                    scsVersion = rex.Replace(scsVersion, replaceFirstPattern, String.Empty)
-                    scsVersion = rex.Replace(scsVersion, replaceSecondPattern, String.Empty)
+                    scsVersion = Regex.Replace(scsVersion, replaceFirstPattern, String.Empty)
+                    scsVersion = Regex.Replace(scsVersion, replaceSecondPattern, String.Empty)
                 Else
                     Throw New Exception(error_solution_alterated)
                 End If
 
-                Dim findSslVersion As grx.Regex = New rex("\*(BraledorScript-Language_version):(.+?);", grx.RegexOptions.IgnoreCase Or grx.RegexOptions.ExplicitCapture Or grx.RegexOptions.Compiled)
-                Dim sslVersionList As grx.MatchCollection = findSslVersion.Matches(content)
+                Dim findSslVersion As Regex = New Regex("\*(BraledorScript-Language_version):(.+?);", RegexOptions.IgnoreCase Or RegexOptions.ExplicitCapture Or RegexOptions.Compiled)
+                Dim sslVersionList As MatchCollection = findSslVersion.Matches(content)
                 Dim oldSslVersion As String
                 If sslVersionList.Count > 0 Then
                     oldSslVersion = sslVersionList(0).Value
                     sslVersion = sslVersionList(0).Value
-                    sslVersion = rex.Replace(sslVersion, replaceFirstPattern, String.Empty)
-                    sslVersion = rex.Replace(sslVersion, replaceSecondPattern, String.Empty)
+                    sslVersion = Regex.Replace(sslVersion, replaceFirstPattern, String.Empty)
+                    sslVersion = Regex.Replace(sslVersion, replaceSecondPattern, String.Empty)
                 Else
                     Throw New Exception(error_solution_alterated)
                 End If
@@ -438,7 +423,7 @@ Public Class Manager
                     Dim newScsText As String = oldScsVersion.Replace(scsVersion, newScsVersion)
                     Dim newSslText As String = oldSslVersion.Replace(sslVersion, ProjectPaths.Paths.defaultSSLVersion)
                     content = content.Replace(oldScsVersion, newScsText).Replace(oldSslVersion, newSslText)
-                    Dim sw As stm = vfl.CreateText(sPath)
+                    Dim sw As StreamWriter = File.CreateText(sPath)
                     sw.Write(content)
                     sw.Close()
 
@@ -446,12 +431,12 @@ Public Class Manager
                     sslVersion = ProjectPaths.Paths.defaultSSLVersion
                 End If
 
-                Dim findSolutionName As grx.Regex = New rex("\*(solution-name):(.+?);", grx.RegexOptions.IgnoreCase Or grx.RegexOptions.ExplicitCapture Or grx.RegexOptions.Compiled)
+                Dim findSolutionName As Regex = New Regex("\*(solution-name):(.+?);", RegexOptions.IgnoreCase Or RegexOptions.ExplicitCapture Or RegexOptions.Compiled)
                 lst = findSolutionName.Matches(content)
                 If lst.Count > 0 Then
                     solutionName = lst(0).Value
-                    solutionName = rex.Replace(solutionName, replaceFirstPattern, String.Empty)
-                    solutionName = rex.Replace(solutionName, replaceSecondPattern, String.Empty)
+                    solutionName = Regex.Replace(solutionName, replaceFirstPattern, String.Empty)
+                    solutionName = Regex.Replace(solutionName, replaceSecondPattern, String.Empty)
                 Else
                     Throw New Exception(error_solution_alterated)
                 End If
@@ -473,13 +458,13 @@ Public Class Manager
 
                 ' Entries look like folder:['style\img']. The lazy match stops at the first '], so
                 ' that pair cannot appear inside a path.
-                Dim findFoldersInRows As New rex("(folder:)\['{1}.+?'\]")
+                Dim findFoldersInRows As New Regex("(folder:)\['{1}.+?'\]")
                 Dim lstFoldersInRows As New List(Of String)
-                For Each ma As grx.Match In findFoldersInRows.Matches(content)
+                For Each ma As Match In findFoldersInRows.Matches(content)
                     Dim val As String = ma.Value.Replace("folder:['", String.Empty).Replace("']", String.Empty)
                     Try
                         lstFoldersInRows.Add(val)
-                        AddFolderToIntelliSenseDir(pth.GetFileName(val))
+                        AddFolderToIntelliSenseDir(Path.GetFileName(val))
                     Catch ex As Exception
                         ' An entry that cannot be added is dropped from the solution file instead
                         ' of stopping the load.
@@ -491,13 +476,13 @@ Public Class Manager
                 ' already in the tree.
                 PopulateTreeView(treeView, lstFoldersInRows, "\"c)
 
-                Dim findFilesInRows As New rex("(file:)\['{1}.+?'\]")
+                Dim findFilesInRows As New Regex("(file:)\['{1}.+?'\]")
                 Dim lstFilesInRows As New List(Of String)
-                For Each ma As grx.Match In findFilesInRows.Matches(content)
+                For Each ma As Match In findFilesInRows.Matches(content)
                     Dim val As String = ma.Value.Replace("file:['", String.Empty).Replace("']", String.Empty)
                     Try
                         lstFilesInRows.Add(val)
-                        AddFileToIntelliSenseDoc(pth.GetFileName(val))
+                        AddFileToIntelliSenseDoc(Path.GetFileName(val))
                     Catch ex As Exception
                         DeleteFileFromSolution(val)
                     End Try
@@ -542,14 +527,14 @@ Public Class Manager
             ''' missing file throws to the caller.
             ''' </summary>
             Public Shared Function checkSolutionIntegrity(ByVal sPath As String) As Boolean
-                Dim content As String = vfl.ReadAllText(sPath)
+                Dim content As String = File.ReadAllText(sPath)
                 Dim dicPatterns As New List(Of String) From {"#(scs-data)", "#(end scs-data)", "#(project-data)", "#(end project-data)", "#(project-folders)",
                     "#(end project-folders)", "#(project-files)", "#(end project-files)", "#(project-options)", "#(end project-options)", "#(opened-tabs)",
                     "#(end opened-tabs)"}
                 Try
                     For Each p As String In dicPatterns
-                        Dim rx As New grx.Regex(p, grx.RegexOptions.IgnoreCase Or grx.RegexOptions.ExplicitCapture Or grx.RegexOptions.Compiled)
-                        Dim lst As grx.MatchCollection = rx.Matches(content)
+                        Dim rx As New Regex(p, RegexOptions.IgnoreCase Or RegexOptions.ExplicitCapture Or RegexOptions.Compiled)
+                        Dim lst As MatchCollection = rx.Matches(content)
                         If lst.Count <= 0 Then
                             Return False
                         End If
@@ -567,25 +552,25 @@ Public Class Manager
             ''' unchanged.
             ''' </summary>
             Public Shared Sub fixSolutionData(ByVal sPath As String)
-                Dim content As String = vfl.ReadAllText(sPath)
+                Dim content As String = File.ReadAllText(sPath)
                 Try
                     Dim dicPatterns As New List(Of String) From {"#(scs-data)[^#]*?#(end scs-data)", "#(project-data)[^#]*?#(end project-data)", "#(project-folders)[^#]*?#(end project-folders)",
                         "#(project-files)[^#]*?#(end project-files)", "#(project-options)[^#]*?#(end project-options)", "#(opened-tabs)[^#]*?#(end opened-tabs)"}
                     For Each p As String In dicPatterns
-                        Dim rx As New grx.Regex(p, grx.RegexOptions.IgnoreCase Or grx.RegexOptions.ExplicitCapture Or grx.RegexOptions.Compiled)
+                        Dim rx As New Regex(p, RegexOptions.IgnoreCase Or RegexOptions.ExplicitCapture Or RegexOptions.Compiled)
 
-                        For Each ma As grx.Match In rx.Matches(content)
+                        For Each ma As Match In rx.Matches(content)
                             ' A CRLF is itself two characters, so every run of line breaks,
                             ' including a single one, becomes one Environment.NewLine. Example:
                             ' "a\r\n\r\nb" becomes "a" & NewLine & "b".
                             Dim rowsExp As String = "[\r\n]{2,}"
-                            Dim mod_ma As String = rex.Replace(ma.Value, rowsExp, Environment.NewLine)
+                            Dim mod_ma As String = Regex.Replace(ma.Value, rowsExp, Environment.NewLine)
                             content = content.Replace(ma.Value, mod_ma)
                         Next
                     Next
                     ' The file is rewritten even when nothing changed. A failure during matching
                     ' is only logged, and in that case the file is not written.
-                    Dim sw As stm = vfl.CreateText(sPath)
+                    Dim sw As StreamWriter = File.CreateText(sPath)
                     sw.Write(content)
                     sw.Close()
                 Catch ex As Exception
@@ -606,7 +591,7 @@ Public Class Manager
                 ' For dot-files such as ".gitignore", GetExtension returns the whole name, so
                 ' those names are listed here too. Comparison with existing names is
                 ' case-sensitive.
-                Dim fileExt As String = pth.GetExtension(fileName)
+                Dim fileExt As String = Path.GetExtension(fileName)
                 Select Case fileExt
                     Case ".html", ".htm", ".css", ".js", ".php", ".xml", ".txt", ".rtf", ".svg", ".htaccess", ".gitattributes", ".gitignore", ".cs", ".vb"
                         For Each f As String In Widgets.IntelliSense.documents
@@ -638,7 +623,7 @@ Public Class Manager
             End Sub
 
             Public Shared Sub RemoveFileFromIntelliSenseDoc(ByVal fileName As String)
-                Dim fileExt As String = pth.GetExtension(fileName)
+                Dim fileExt As String = Path.GetExtension(fileName)
                 Select Case fileExt
                     Case ".html", ".htm", ".css", ".js", ".php", ".xml", ".txt", ".rtf", ".svg", ".htaccess", ".gitattributes", ".gitignore", ".cs", ".vb"
                         For Each f As String In Widgets.IntelliSense.documents
@@ -657,15 +642,15 @@ Public Class Manager
             End Sub
 
             Public Shared Function numberOfFoldersWithSameName(ByVal folderName As String) As Integer
-                Dim dirExp As grx.Regex
-                Dim content As String = vfl.ReadAllText(ProjectPaths.Paths.SolutionPath)
+                Dim dirExp As Regex
+                Dim content As String = File.ReadAllText(ProjectPaths.Paths.SolutionPath)
                 Dim counter As Integer = 0
 
-                dirExp = New rex("(folder:)\['{1}.+?'\]")
-                For Each r As grx.Match In dirExp.Matches(content)
+                dirExp = New Regex("(folder:)\['{1}.+?'\]")
+                For Each r As Match In dirExp.Matches(content)
                     ' Only the last path segment is compared, so folders with the same name
                     ' anywhere in the tree are counted.
-                    Dim dirName As String = pth.GetFileName(r.Value.Replace("folder:['", String.Empty).Replace("']", String.Empty))
+                    Dim dirName As String = Path.GetFileName(r.Value.Replace("folder:['", String.Empty).Replace("']", String.Empty))
                     If dirName = folderName Then
                         counter += 1
                     End If
@@ -676,13 +661,13 @@ Public Class Manager
             End Function
 
             Public Shared Function numberOfFilesWithSameName(ByVal fileName As String) As Integer
-                Dim fileExp As grx.Regex
-                Dim content As String = vfl.ReadAllText(ProjectPaths.Paths.SolutionPath)
+                Dim fileExp As Regex
+                Dim content As String = File.ReadAllText(ProjectPaths.Paths.SolutionPath)
                 Dim counter As Integer = 0
 
-                fileExp = New rex("(file:)\['{1}.+?'\]")
-                For Each r As grx.Match In fileExp.Matches(content)
-                    Dim tmpFileName As String = pth.GetFileName(r.Value.Replace("file:['", String.Empty).Replace("']", String.Empty))
+                fileExp = New Regex("(file:)\['{1}.+?'\]")
+                For Each r As Match In fileExp.Matches(content)
+                    Dim tmpFileName As String = Path.GetFileName(r.Value.Replace("file:['", String.Empty).Replace("']", String.Empty))
                     If tmpFileName = fileName Then
                         counter += 1
                     End If
@@ -701,12 +686,12 @@ Public Class Manager
                 AddFolderToIntelliSenseDir(folderName)
                 Widgets.IntelliSense.Menu.UpdateAutocompleteMenu()
 
-                Dim content As String = vfl.ReadAllText(ProjectPaths.Paths.SolutionPath)
+                Dim content As String = File.ReadAllText(ProjectPaths.Paths.SolutionPath)
                 Dim newFolder As String = "folder:['" & rootDir & "\" & folderName & "']"
                 If Not content.Contains(newFolder) Then
                     content = content.Replace("#end project-folders", newFolder & Environment.NewLine & "#end project-folders")
                 End If
-                Dim sw As stm = vfl.CreateText(ProjectPaths.Paths.SolutionPath)
+                Dim sw As StreamWriter = File.CreateText(ProjectPaths.Paths.SolutionPath)
                 sw.Write(content)
                 sw.Close()
             End Sub
@@ -715,12 +700,12 @@ Public Class Manager
                 AddFileToIntelliSenseDoc(fileName)
                 Widgets.IntelliSense.Menu.UpdateAutocompleteMenu()
 
-                Dim content As String = vfl.ReadAllText(ProjectPaths.Paths.SolutionPath)
+                Dim content As String = File.ReadAllText(ProjectPaths.Paths.SolutionPath)
                 Dim newFile As String = "file:['" & rootDir & "\" & fileName & "']"
                 ' Unlike folders, files are not checked for duplicates. The entry is placed before
                 ' every occurrence of the end marker.
                 content = content.Replace("#end project-files", newFile & Environment.NewLine & "#end project-files")
-                Dim sw As stm = vfl.CreateText(ProjectPaths.Paths.SolutionPath)
+                Dim sw As StreamWriter = File.CreateText(ProjectPaths.Paths.SolutionPath)
                 sw.Write(content)
                 sw.Close()
             End Sub
@@ -728,11 +713,11 @@ Public Class Manager
             Public Shared Sub AddOpenedTabReferenceToSolution(ByVal treePath As String)
                 ' Only extensions that pass isSupportedTab are recorded. For any other extension
                 ' the file is not touched.
-                If isSupportedTab(pth.GetExtension(treePath)) Then
-                    Dim content As String = vfl.ReadAllText(ProjectPaths.Paths.SolutionPath)
+                If isSupportedTab(Path.GetExtension(treePath)) Then
+                    Dim content As String = File.ReadAllText(ProjectPaths.Paths.SolutionPath)
                     Dim tabToAdd As String = "tab:['" & treePath & "']"
                     content = content.Replace("#end opened-tabs", tabToAdd & Environment.NewLine & "#end opened-tabs")
-                    Dim sw As stm = vfl.CreateText(ProjectPaths.Paths.SolutionPath)
+                    Dim sw As StreamWriter = File.CreateText(ProjectPaths.Paths.SolutionPath)
                     sw.Write(content)
                     sw.Close()
                 End If
@@ -749,16 +734,16 @@ Public Class Manager
             ''' content.Replace changes every identical copy of an entry at once.
             ''' </summary>
             Public Shared Sub RenameFolderInSolution(ByVal oldFolderPath As String, ByVal newFolderPath As String)
-                Dim oldFolderName As String = pth.GetFileName(oldFolderPath)
-                Dim newFolderName As String = pth.GetFileName(newFolderPath)
+                Dim oldFolderName As String = Path.GetFileName(oldFolderPath)
+                Dim newFolderName As String = Path.GetFileName(newFolderPath)
                 RemoveFolderFromIntelliSenseDir(oldFolderName)
                 AddFolderToIntelliSenseDir(newFolderName)
                 Widgets.IntelliSense.Menu.UpdateAutocompleteMenu()
 
-                Dim dirExp, fileExp As grx.Regex
-                Dim content As String = vfl.ReadAllText(ProjectPaths.Paths.SolutionPath)
-                dirExp = New rex("(folder:)\['{1}.+?'\]")
-                For Each m As grx.Match In dirExp.Matches(content)
+                Dim dirExp, fileExp As Regex
+                Dim content As String = File.ReadAllText(ProjectPaths.Paths.SolutionPath)
+                dirExp = New Regex("(folder:)\['{1}.+?'\]")
+                For Each m As Match In dirExp.Matches(content)
                     Dim tmpItem As String = m.Value
                     Dim tmp As String = tmpItem.Replace("folder:['", String.Empty).Replace("']", String.Empty)
                     If IsInFolder(tmp, oldFolderPath) Then
@@ -766,8 +751,8 @@ Public Class Manager
                         content = content.Replace(tmpItem, mod_m)
                     End If
                 Next
-                fileExp = New rex("(file:)\['{1}.+?'\]")
-                For Each m As grx.Match In fileExp.Matches(content)
+                fileExp = New Regex("(file:)\['{1}.+?'\]")
+                For Each m As Match In fileExp.Matches(content)
                     Dim tmpItem As String = m.Value
                     Dim tmp As String = tmpItem.Replace("file:['", String.Empty).Replace("']", String.Empty)
                     If IsInFolder(tmp, oldFolderPath) Then
@@ -775,23 +760,23 @@ Public Class Manager
                         content = content.Replace(tmpItem, mod_m)
                     End If
                 Next
-                Dim sw As stm = vfl.CreateText(ProjectPaths.Paths.SolutionPath)
+                Dim sw As StreamWriter = File.CreateText(ProjectPaths.Paths.SolutionPath)
                 sw.Write(content)
                 sw.Close()
                 RenameOpenedTabReferenceInSolution(oldFolderPath, newFolderPath, False)
             End Sub
 
             Public Shared Sub RenameFileInSolution(ByVal oldFilePath As String, ByVal newFilePath As String)
-                Dim oldFileName As String = pth.GetFileName(oldFilePath)
-                Dim newFileName As String = pth.GetFileName(newFilePath)
+                Dim oldFileName As String = Path.GetFileName(oldFilePath)
+                Dim newFileName As String = Path.GetFileName(newFilePath)
                 RemoveFileFromIntelliSenseDoc(oldFileName)
                 AddFileToIntelliSenseDoc(newFileName)
                 Widgets.IntelliSense.Menu.UpdateAutocompleteMenu()
 
-                Dim fileExp As grx.Regex
-                Dim content As String = vfl.ReadAllText(ProjectPaths.Paths.SolutionPath)
-                fileExp = New rex("(file:)\['{1}.+?'\]")
-                For Each m As grx.Match In fileExp.Matches(content)
+                Dim fileExp As Regex
+                Dim content As String = File.ReadAllText(ProjectPaths.Paths.SolutionPath)
+                fileExp = New Regex("(file:)\['{1}.+?'\]")
+                For Each m As Match In fileExp.Matches(content)
                     Dim tmpItem As String = m.Value
                     ' Only the first file entry that equals oldFilePath is changed.
                     If tmpItem = "file:['" & oldFilePath & "']" Then
@@ -800,7 +785,7 @@ Public Class Manager
                         Exit For
                     End If
                 Next
-                Dim sw As stm = vfl.CreateText(ProjectPaths.Paths.SolutionPath)
+                Dim sw As StreamWriter = File.CreateText(ProjectPaths.Paths.SolutionPath)
                 sw.Write(content)
                 sw.Close()
                 RenameOpenedTabReferenceInSolution(oldFilePath, newFilePath, True)
@@ -811,27 +796,27 @@ Public Class Manager
             ''' nested content goes with the folder.
             ''' </summary>
             Public Shared Sub DeleteFolderFromSolution(ByVal treePath As String)
-                Dim content As String = vfl.ReadAllText(ProjectPaths.Paths.SolutionPath)
-                Dim dirExp As New rex("(folder:)\['{1}.+?'\]")
-                For Each m As grx.Match In dirExp.Matches(content)
+                Dim content As String = File.ReadAllText(ProjectPaths.Paths.SolutionPath)
+                Dim dirExp As New Regex("(folder:)\['{1}.+?'\]")
+                For Each m As Match In dirExp.Matches(content)
                     Dim tmp As String = m.Value.Replace("folder:['", String.Empty).Replace("']", String.Empty)
                     If IsInFolder(tmp, treePath) Then
                         content = content.Replace(m.Value, String.Empty)
                         ' The name counts read the solution file on disk. Until the write below,
                         ' that file still holds the entries being removed here.
-                        RemoveFolderFromIntelliSenseDir(pth.GetFileName(tmp))
+                        RemoveFolderFromIntelliSenseDir(Path.GetFileName(tmp))
                     End If
                 Next
-                Dim fileExp As New rex("(file:)\['{1}.+?'\]")
-                For Each m As grx.Match In fileExp.Matches(content)
+                Dim fileExp As New Regex("(file:)\['{1}.+?'\]")
+                For Each m As Match In fileExp.Matches(content)
                     Dim tmp As String = m.Value.Replace("file:['", String.Empty).Replace("']", String.Empty)
                     If IsInFolder(tmp, treePath) Then
                         content = content.Replace(m.Value, String.Empty)
-                        RemoveFileFromIntelliSenseDoc(pth.GetFileName(tmp))
+                        RemoveFileFromIntelliSenseDoc(Path.GetFileName(tmp))
                     End If
                 Next
                 Widgets.IntelliSense.Menu.UpdateAutocompleteMenu()
-                Dim sw As stm = vfl.CreateText(ProjectPaths.Paths.SolutionPath)
+                Dim sw As StreamWriter = File.CreateText(ProjectPaths.Paths.SolutionPath)
                 sw.Write(content)
                 sw.Close()
                 DeleteOpenedTabReferenceFromSolution(treePath, False)
@@ -843,18 +828,18 @@ Public Class Manager
             ''' first match is removed.
             ''' </summary>
             Public Shared Sub DeleteFileFromSolution(ByVal treePath As String)
-                Dim content As String = vfl.ReadAllText(ProjectPaths.Paths.SolutionPath)
-                Dim fileExp As New rex("(file:)\['{1}.+?'\]")
-                For Each m As grx.Match In fileExp.Matches(content)
+                Dim content As String = File.ReadAllText(ProjectPaths.Paths.SolutionPath)
+                Dim fileExp As New Regex("(file:)\['{1}.+?'\]")
+                For Each m As Match In fileExp.Matches(content)
                     Dim tmp As String = m.Value.Replace("file:['", String.Empty).Replace("']", String.Empty)
                     If tmp = treePath Then
                         content = content.Replace(m.Value, String.Empty)
-                        RemoveFileFromIntelliSenseDoc(pth.GetFileName(tmp))
+                        RemoveFileFromIntelliSenseDoc(Path.GetFileName(tmp))
                         Exit For
                     End If
                 Next
                 Widgets.IntelliSense.Menu.UpdateAutocompleteMenu()
-                Dim sw As stm = vfl.CreateText(ProjectPaths.Paths.SolutionPath)
+                Dim sw As StreamWriter = File.CreateText(ProjectPaths.Paths.SolutionPath)
                 sw.Write(content)
                 sw.Close()
                 DeleteOpenedTabReferenceFromSolution(treePath, True)
@@ -862,9 +847,9 @@ Public Class Manager
             End Sub
 
             Public Shared Sub DeleteOpenedTabReferenceFromSolution(ByVal treePath As String, ByVal isFile As Boolean)
-                Dim content As String = vfl.ReadAllText(ProjectPaths.Paths.SolutionPath)
-                Dim tabExp As New rex("(tab:)\['{1}.+?'\]")
-                For Each m As grx.Match In tabExp.Matches(content)
+                Dim content As String = File.ReadAllText(ProjectPaths.Paths.SolutionPath)
+                Dim tabExp As New Regex("(tab:)\['{1}.+?'\]")
+                For Each m As Match In tabExp.Matches(content)
                     Dim tmp As String = m.Value.Replace("tab:['", String.Empty).Replace("']", String.Empty)
                     If isFile Then
                         If tmp = treePath Then
@@ -877,16 +862,16 @@ Public Class Manager
                         End If
                     End If
                 Next
-                Dim sw As stm = vfl.CreateText(ProjectPaths.Paths.SolutionPath)
+                Dim sw As StreamWriter = File.CreateText(ProjectPaths.Paths.SolutionPath)
                 sw.Write(content)
                 sw.Close()
                 fixSolutionData(ProjectPaths.Paths.SolutionPath)
             End Sub
 
             Public Shared Sub RenameOpenedTabReferenceInSolution(ByVal oldPath As String, ByVal newPath As String, ByVal isFile As Boolean)
-                Dim content As String = vfl.ReadAllText(ProjectPaths.Paths.SolutionPath)
-                Dim tabsExp As New rex("(tab:)\['{1}.+?'\]")
-                For Each m As grx.Match In tabsExp.Matches(content)
+                Dim content As String = File.ReadAllText(ProjectPaths.Paths.SolutionPath)
+                Dim tabsExp As New Regex("(tab:)\['{1}.+?'\]")
+                For Each m As Match In tabsExp.Matches(content)
                     Dim tmpItem As String = m.Value
                     Dim tmp As String = tmpItem.Replace("tab:['", String.Empty).Replace("']", String.Empty)
                     If If(isFile, tmp = oldPath, IsInFolder(tmp, oldPath)) Then
@@ -897,15 +882,15 @@ Public Class Manager
                         End If
                     End If
                 Next
-                Dim sw As stm = vfl.CreateText(ProjectPaths.Paths.SolutionPath)
+                Dim sw As StreamWriter = File.CreateText(ProjectPaths.Paths.SolutionPath)
                 sw.Write(content)
                 sw.Close()
             End Sub
 
             Public Shared Function IsFolderInTheSolution(ByVal folderPath As String) As Boolean
-                Dim content As String = vfl.ReadAllText(ProjectPaths.Paths.SolutionPath)
-                Dim dirExp As New rex("(folder:)\['{1}.+?'\]")
-                For Each m As grx.Match In dirExp.Matches(content)
+                Dim content As String = File.ReadAllText(ProjectPaths.Paths.SolutionPath)
+                Dim dirExp As New Regex("(folder:)\['{1}.+?'\]")
+                For Each m As Match In dirExp.Matches(content)
                     Dim tmp As String = m.Value.Replace("folder:['", String.Empty).Replace("']", String.Empty)
                     ' This is an exact path match, unlike folder delete and rename, which also act
                     ' on the entries under the path.
@@ -920,13 +905,13 @@ Public Class Manager
             ''' True when path is folderPath itself or lies under it: "Site\pics" is not under "Site\pic".
             ''' </summary>
             Public Shared Function IsInFolder(ByVal path As String, ByVal folderPath As String) As Boolean
-                Return path = folderPath OrElse path.StartsWith(folderPath & "\", ste.Ordinal)
+                Return path = folderPath OrElse path.StartsWith(folderPath & "\", StringComparison.Ordinal)
             End Function
 
             Public Shared Function IsFileInTheSolution(ByVal filePath As String) As Boolean
-                Dim content As String = vfl.ReadAllText(ProjectPaths.Paths.SolutionPath)
-                Dim filesExp As New rex("(file:)\['{1}.+?'\]")
-                For Each m As grx.Match In filesExp.Matches(content)
+                Dim content As String = File.ReadAllText(ProjectPaths.Paths.SolutionPath)
+                Dim filesExp As New Regex("(file:)\['{1}.+?'\]")
+                For Each m As Match In filesExp.Matches(content)
                     Dim tmp As String = m.Value.Replace("file:['", String.Empty).Replace("']", String.Empty)
                     If tmp = filePath Then
                         Return True
@@ -947,8 +932,8 @@ Public Class Manager
         ''' </summary>
         Public Shared Function areAllDllsPresents(ByVal appPath As String) As Boolean
             For Each d In externalDlls
-                Dim path As String = pth.Combine(appPath, d)
-                If Not vfl.Exists(path) Then
+                Dim path As String = IO.Path.Combine(appPath, d)
+                If Not File.Exists(path) Then
                     Return False
                 End If
             Next
