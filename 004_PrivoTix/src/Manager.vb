@@ -418,8 +418,7 @@ Public Class Manager
                     ' its quoting are kept. For example, "1.3.0" becomes "1.4.2", and the script
                     ' language version becomes defaultSSLVersion. The file is written before
                     ' parsing continues, and all later steps use this upgraded content.
-                    Dim verComponents As String() = {Reflection.Assembly.GetEntryAssembly()?.GetName().Version.Major.ToString, ".", Reflection.Assembly.GetEntryAssembly()?.GetName().Version.Minor.ToString, ".", Reflection.Assembly.GetEntryAssembly()?.GetName().Version.Build.ToString}
-                    Dim newScsVersion As String = String.Concat(verComponents)
+                    Dim newScsVersion As String = curVer.ToString
                     Dim newScsText As String = oldScsVersion.Replace(scsVersion, newScsVersion)
                     Dim newSslText As String = oldSslVersion.Replace(sslVersion, ProjectPaths.Paths.defaultSSLVersion)
                     content = content.Replace(oldScsVersion, newScsText).Replace(oldSslVersion, newSslText)
