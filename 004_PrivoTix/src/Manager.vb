@@ -527,11 +527,11 @@ Public Class Manager
             ''' </summary>
             Public Shared Function checkSolutionIntegrity(ByVal sPath As String) As Boolean
                 Dim content As String = File.ReadAllText(sPath)
-                Dim dicPatterns As New List(Of String) From {"#(scs-data)", "#(end scs-data)", "#(project-data)", "#(end project-data)", "#(project-folders)",
+                Dim patterns As New List(Of String) From {"#(scs-data)", "#(end scs-data)", "#(project-data)", "#(end project-data)", "#(project-folders)",
                     "#(end project-folders)", "#(project-files)", "#(end project-files)", "#(project-options)", "#(end project-options)", "#(opened-tabs)",
                     "#(end opened-tabs)"}
                 Try
-                    For Each p As String In dicPatterns
+                    For Each p As String In patterns
                         Dim rx As New Regex(p, RegexOptions.IgnoreCase Or RegexOptions.ExplicitCapture Or RegexOptions.Compiled)
                         Dim lst As MatchCollection = rx.Matches(content)
                         If lst.Count <= 0 Then
@@ -553,9 +553,9 @@ Public Class Manager
             Public Shared Sub fixSolutionData(ByVal sPath As String)
                 Dim content As String = File.ReadAllText(sPath)
                 Try
-                    Dim dicPatterns As New List(Of String) From {"#(scs-data)[^#]*?#(end scs-data)", "#(project-data)[^#]*?#(end project-data)", "#(project-folders)[^#]*?#(end project-folders)",
+                    Dim patterns As New List(Of String) From {"#(scs-data)[^#]*?#(end scs-data)", "#(project-data)[^#]*?#(end project-data)", "#(project-folders)[^#]*?#(end project-folders)",
                         "#(project-files)[^#]*?#(end project-files)", "#(project-options)[^#]*?#(end project-options)", "#(opened-tabs)[^#]*?#(end opened-tabs)"}
-                    For Each p As String In dicPatterns
+                    For Each p As String In patterns
                         Dim rx As New Regex(p, RegexOptions.IgnoreCase Or RegexOptions.ExplicitCapture Or RegexOptions.Compiled)
 
                         For Each ma As Match In rx.Matches(content)
