@@ -563,8 +563,8 @@ Public Class Manager
                             ' including a single one, becomes one Environment.NewLine. Example:
                             ' "a\r\n\r\nb" becomes "a" & NewLine & "b".
                             Dim rowsExp As String = "[\r\n]{2,}"
-                            Dim mod_ma As String = Regex.Replace(ma.Value, rowsExp, Environment.NewLine)
-                            content = content.Replace(ma.Value, mod_ma)
+                            Dim newSection As String = Regex.Replace(ma.Value, rowsExp, Environment.NewLine)
+                            content = content.Replace(ma.Value, newSection)
                         Next
                     Next
                     ' The file is rewritten even when nothing changed. A failure during matching
@@ -743,20 +743,18 @@ Public Class Manager
                 Dim content As String = File.ReadAllText(ProjectPaths.Paths.SolutionPath)
                 dirExp = New Regex("(folder:)\['{1}.+?'\]")
                 For Each m As Match In dirExp.Matches(content)
-                    Dim tmpItem As String = m.Value
-                    Dim tmp As String = tmpItem.Replace("folder:['", String.Empty).Replace("']", String.Empty)
-                    If IsInFolder(tmp, oldFolderPath) Then
-                        Dim mod_m As String = "folder:['" & newFolderPath & tmp.Substring(oldFolderPath.Length) & "']"
-                        content = content.Replace(tmpItem, mod_m)
+                    Dim entryPath As String = m.Value.Replace("folder:['", String.Empty).Replace("']", String.Empty)
+                    If IsInFolder(entryPath, oldFolderPath) Then
+                        Dim newEntry As String = "folder:['" & newFolderPath & entryPath.Substring(oldFolderPath.Length) & "']"
+                        content = content.Replace(m.Value, newEntry)
                     End If
                 Next
                 fileExp = New Regex("(file:)\['{1}.+?'\]")
                 For Each m As Match In fileExp.Matches(content)
-                    Dim tmpItem As String = m.Value
-                    Dim tmp As String = tmpItem.Replace("file:['", String.Empty).Replace("']", String.Empty)
-                    If IsInFolder(tmp, oldFolderPath) Then
-                        Dim mod_m As String = "file:['" & newFolderPath & tmp.Substring(oldFolderPath.Length) & "']"
-                        content = content.Replace(tmpItem, mod_m)
+                    Dim entryPath As String = m.Value.Replace("file:['", String.Empty).Replace("']", String.Empty)
+                    If IsInFolder(entryPath, oldFolderPath) Then
+                        Dim newEntry As String = "file:['" & newFolderPath & entryPath.Substring(oldFolderPath.Length) & "']"
+                        content = content.Replace(m.Value, newEntry)
                     End If
                 Next
                 Dim sw As StreamWriter = File.CreateText(ProjectPaths.Paths.SolutionPath)
@@ -776,11 +774,10 @@ Public Class Manager
                 Dim content As String = File.ReadAllText(ProjectPaths.Paths.SolutionPath)
                 fileExp = New Regex("(file:)\['{1}.+?'\]")
                 For Each m As Match In fileExp.Matches(content)
-                    Dim tmpItem As String = m.Value
                     ' Only the first file entry that equals oldFilePath is changed.
-                    If tmpItem = "file:['" & oldFilePath & "']" Then
-                        Dim mod_m As String = "file:['" & newFilePath & "']"
-                        content = content.Replace(tmpItem, mod_m)
+                    If m.Value = "file:['" & oldFilePath & "']" Then
+                        Dim newEntry As String = "file:['" & newFilePath & "']"
+                        content = content.Replace(m.Value, newEntry)
                         Exit For
                     End If
                 Next
@@ -798,20 +795,20 @@ Public Class Manager
                 Dim content As String = File.ReadAllText(ProjectPaths.Paths.SolutionPath)
                 Dim dirExp As New Regex("(folder:)\['{1}.+?'\]")
                 For Each m As Match In dirExp.Matches(content)
-                    Dim tmp As String = m.Value.Replace("folder:['", String.Empty).Replace("']", String.Empty)
-                    If IsInFolder(tmp, treePath) Then
+                    Dim entryPath As String = m.Value.Replace("folder:['", String.Empty).Replace("']", String.Empty)
+                    If IsInFolder(entryPath, treePath) Then
                         content = content.Replace(m.Value, String.Empty)
                         ' The name counts read the solution file on disk. Until the write below,
                         ' that file still holds the entries being removed here.
-                        RemoveFolderFromIntelliSenseDir(Path.GetFileName(tmp))
+                        RemoveFolderFromIntelliSenseDir(Path.GetFileName(entryPath))
                     End If
                 Next
                 Dim fileExp As New Regex("(file:)\['{1}.+?'\]")
                 For Each m As Match In fileExp.Matches(content)
-                    Dim tmp As String = m.Value.Replace("file:['", String.Empty).Replace("']", String.Empty)
-                    If IsInFolder(tmp, treePath) Then
+                    Dim entryPath As String = m.Value.Replace("file:['", String.Empty).Replace("']", String.Empty)
+                    If IsInFolder(entryPath, treePath) Then
                         content = content.Replace(m.Value, String.Empty)
-                        RemoveFileFromIntelliSenseDoc(Path.GetFileName(tmp))
+                        RemoveFileFromIntelliSenseDoc(Path.GetFileName(entryPath))
                     End If
                 Next
                 Widgets.IntelliSense.Menu.UpdateAutocompleteMenu()
@@ -830,10 +827,10 @@ Public Class Manager
                 Dim content As String = File.ReadAllText(ProjectPaths.Paths.SolutionPath)
                 Dim fileExp As New Regex("(file:)\['{1}.+?'\]")
                 For Each m As Match In fileExp.Matches(content)
-                    Dim tmp As String = m.Value.Replace("file:['", String.Empty).Replace("']", String.Empty)
-                    If tmp = treePath Then
+                    Dim entryPath As String = m.Value.Replace("file:['", String.Empty).Replace("']", String.Empty)
+                    If entryPath = treePath Then
                         content = content.Replace(m.Value, String.Empty)
-                        RemoveFileFromIntelliSenseDoc(Path.GetFileName(tmp))
+                        RemoveFileFromIntelliSenseDoc(Path.GetFileName(entryPath))
                         Exit For
                     End If
                 Next
@@ -849,14 +846,14 @@ Public Class Manager
                 Dim content As String = File.ReadAllText(ProjectPaths.Paths.SolutionPath)
                 Dim tabExp As New Regex("(tab:)\['{1}.+?'\]")
                 For Each m As Match In tabExp.Matches(content)
-                    Dim tmp As String = m.Value.Replace("tab:['", String.Empty).Replace("']", String.Empty)
+                    Dim entryPath As String = m.Value.Replace("tab:['", String.Empty).Replace("']", String.Empty)
                     If isFile Then
-                        If tmp = treePath Then
+                        If entryPath = treePath Then
                             content = content.Replace(m.Value, String.Empty)
                             Exit For
                         End If
                     Else
-                        If IsInFolder(tmp, treePath) Then
+                        If IsInFolder(entryPath, treePath) Then
                             content = content.Replace(m.Value, String.Empty)
                         End If
                     End If
@@ -871,11 +868,10 @@ Public Class Manager
                 Dim content As String = File.ReadAllText(ProjectPaths.Paths.SolutionPath)
                 Dim tabsExp As New Regex("(tab:)\['{1}.+?'\]")
                 For Each m As Match In tabsExp.Matches(content)
-                    Dim tmpItem As String = m.Value
-                    Dim tmp As String = tmpItem.Replace("tab:['", String.Empty).Replace("']", String.Empty)
-                    If If(isFile, tmp = oldPath, IsInFolder(tmp, oldPath)) Then
-                        Dim mod_m As String = "tab:['" & newPath & tmp.Substring(oldPath.Length) & "']"
-                        content = content.Replace(tmpItem, mod_m)
+                    Dim entryPath As String = m.Value.Replace("tab:['", String.Empty).Replace("']", String.Empty)
+                    If If(isFile, entryPath = oldPath, IsInFolder(entryPath, oldPath)) Then
+                        Dim newEntry As String = "tab:['" & newPath & entryPath.Substring(oldPath.Length) & "']"
+                        content = content.Replace(m.Value, newEntry)
                         If isFile Then
                             Exit For
                         End If
@@ -890,10 +886,10 @@ Public Class Manager
                 Dim content As String = File.ReadAllText(ProjectPaths.Paths.SolutionPath)
                 Dim dirExp As New Regex("(folder:)\['{1}.+?'\]")
                 For Each m As Match In dirExp.Matches(content)
-                    Dim tmp As String = m.Value.Replace("folder:['", String.Empty).Replace("']", String.Empty)
+                    Dim entryPath As String = m.Value.Replace("folder:['", String.Empty).Replace("']", String.Empty)
                     ' This is an exact path match, unlike folder delete and rename, which also act
                     ' on the entries under the path.
-                    If tmp = folderPath Then
+                    If entryPath = folderPath Then
                         Return True
                     End If
                 Next
@@ -911,8 +907,8 @@ Public Class Manager
                 Dim content As String = File.ReadAllText(ProjectPaths.Paths.SolutionPath)
                 Dim filesExp As New Regex("(file:)\['{1}.+?'\]")
                 For Each m As Match In filesExp.Matches(content)
-                    Dim tmp As String = m.Value.Replace("file:['", String.Empty).Replace("']", String.Empty)
-                    If tmp = filePath Then
+                    Dim entryPath As String = m.Value.Replace("file:['", String.Empty).Replace("']", String.Empty)
+                    If entryPath = filePath Then
                         Return True
                     End If
                 Next
