@@ -125,7 +125,7 @@ Namespace Widgets
                 editor = sender
                 Dim place = editor.Selection.Start
                 Dim line As String = editor.Text.Split(ControlChars.Lf)(place.iLine)
-                prefix = Text.RegularExpressions.Regex.Match(line.Substring(0, Math.Min(place.iChar, line.Length)), "[\w.\-]+$").Value
+                prefix = Regex.Match(line.Substring(0, Math.Min(place.iChar, line.Length)), "[\w.\-]+$").Value
                 Fill()
             End Sub
 
