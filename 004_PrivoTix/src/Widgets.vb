@@ -160,7 +160,7 @@ Namespace Widgets
         ''' </summary>
         Public Shared Function IsWebServerOk(ByVal directory As String, ByVal port As String, ByVal address As String) As Boolean
             Dim portNumber As Integer
-            If Not IO.Directory.Exists(directory) OrElse Not Integer.TryParse(port, portNumber) OrElse portNumber < 1 OrElse portNumber > 65535 Then
+            If Not IO.Directory.Exists(directory) OrElse Not Integer.TryParse(port, portNumber) OrElse portNumber < 1 OrElse portNumber > Net.IPEndPoint.MaxPort Then
                 Return False
             End If
             Try
