@@ -103,8 +103,7 @@ Partial Public Class StarlyCodeIDE
 
                 SaveMenu1.Enabled = CurrentTB.IsChanged
                 BtnSave.Enabled = CurrentTB.IsChanged
-                Dim isChanged As Boolean = CurrentTB.IsChanged
-                Select Case isChanged
+                Select Case CurrentTB.IsChanged
                     Case True
                         ' The " *" suffix is added at most once and stripped when the document is
                         ' saved or reverted. Titles are compared with this suffix included.
@@ -120,9 +119,9 @@ Partial Public Class StarlyCodeIDE
 
                 Select Case CurrentTB.Language
                     ' Relies on the numeric order of the Language enum: every value below HTML,
-                    ' the value just before JS, and JS itself disable Run. Reordering the enum
-                    ' changes which files can be run.
-                    Case Is < Language.HTML, Language.JS - 1, Language.JS
+                    ' CSS and JS disable Run. Reordering the enum changes which files can be
+                    ' run.
+                    Case Is < Language.HTML, Language.CSS, Language.JS
                         RunReleaseMenu1.Enabled = False
                         RunReleaseCtxNotify.Enabled = False
                     Case Else
