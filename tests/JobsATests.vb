@@ -121,7 +121,7 @@ Public Class JobsATests
         Settings.SetSettingValue("save_auto", "True")
         Settings.SetSettingsInVariables()
         Ide().CurrentTB.SelectedText = "<!-- 3 -->"
-        Ide().GetType().GetMethod("StyIDE_SelectionChangedDelayed", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Ide(), {Ide().CurrentTB, EventArgs.Empty})
+        Ide().GetType().GetMethod("Editor_SelectionChangedDelayed", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Ide(), {Ide().CurrentTB, EventArgs.Empty})
         Assert.Contains("<!-- 2 --><!-- 3 -->", File.ReadAllText(index))
         Assert.False(Ide().CurrentTB.IsChanged)
 

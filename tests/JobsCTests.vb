@@ -108,7 +108,7 @@ Public Class JobsCTests
         Handler(Ide(), "ToolboxListView_MouseDoubleClick", New MouseEventArgs(MouseButtons.Right, 2, 0, 0, 0))
         Assert.Equal("<br>", tb.Text)
         Dim heading = items.Single(Function(i) i.Tag.ToString() = ToolboxItems.html_heading)
-        Invoke("StyIDE_DragDrop", tb, New DragEventArgs(New DataObject(heading), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
+        Invoke("Editor_DragDrop", tb, New DragEventArgs(New DataObject(heading), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
         Assert.StartsWith("<br><h1>", tb.Text)
     End Sub
 

@@ -307,55 +307,53 @@ Partial Public Class StarlyCodeIDE
             tb.ShowScrollBars = True
             tb.TabLength = 2
 
-            Dim styIDE As StarlyIDEtools = tb
-
             ' Gray fill at alpha 50, which is about 20% opacity.
-            styIDE.AddStyle(New MarkerStyle(New SolidBrush(Color.FromArgb(50, Color.Gray))))
+            tb.AddStyle(New MarkerStyle(New SolidBrush(Color.FromArgb(50, Color.Gray))))
 
             'create tab
-            Dim tb1 = New MTabStripItem(If(filePath IsNot Nothing, System.IO.Path.GetFileName(filePath), "[new]"), tb)
-            tb1.Tag = filePath
+            Dim tabItem = New MTabStripItem(If(filePath IsNot Nothing, Path.GetFileName(filePath), "[new]"), tb)
+            tabItem.Tag = filePath
             ' VB compares Nothing as an empty string here, so both Nothing and "" skip reading a
             ' file.
             If filePath <> Nothing Then
-                styIDE.Text = File.ReadAllText(filePath)
+                tb.Text = File.ReadAllText(filePath)
             End If
 
             ' Clearing undo after loading the text stops Undo from blanking the freshly opened
             ' file.
-            styIDE.ClearUndo()
+            tb.ClearUndo()
 
             tb.Tag = New RtbInfo
             ' Must come after Text is assigned, because loading the text would otherwise count as
             ' an edit.
-            styIDE.IsChanged = False 'it prevents setting unsaved changes status to new openned document
+            tb.IsChanged = False 'it prevents setting unsaved changes status to new openned document
 
-            TabControl1.AddTab(tb1)
-            TabControl1.SelectedItem = tb1
+            TabControl1.AddTab(tabItem)
+            TabControl1.SelectedItem = tabItem
             tb.Focus()
 
             ' Delayed text and selection events fire 1000 ms after the last change, which limits
             ' how often handlers run while typing.
-            styIDE.DelayedTextChangedInterval = 1000
+            tb.DelayedTextChangedInterval = 1000
 
-            styIDE.DelayedEventsInterval = 1000
+            tb.DelayedEventsInterval = 1000
             'attach event handlers
-            AddHandler styIDE.TextChanged, AddressOf StyIDE_TextChanged
-            AddHandler styIDE.SelectionChangedDelayed, AddressOf StyIDE_SelectionChangedDelayed
-            AddHandler styIDE.KeyDown, AddressOf StyIDE_KeyDown
-            AddHandler styIDE.MouseMove, AddressOf StyIDE_MouseMove
-            AddHandler styIDE.ToolTipNeeded, AddressOf StyIDE_ToolTipNeeded
-            AddHandler styIDE.DragEnter, AddressOf StyIDE_DragEnter
-            AddHandler styIDE.DragDrop, AddressOf StyIDE_DragDrop
+            AddHandler tb.TextChanged, AddressOf Editor_TextChanged
+            AddHandler tb.SelectionChangedDelayed, AddressOf Editor_SelectionChangedDelayed
+            AddHandler tb.KeyDown, AddressOf Editor_KeyDown
+            AddHandler tb.MouseMove, AddressOf Editor_MouseMove
+            AddHandler tb.ToolTipNeeded, AddressOf Editor_ToolTipNeeded
+            AddHandler tb.DragEnter, AddressOf Editor_DragEnter
+            AddHandler tb.DragDrop, AddressOf Editor_DragDrop
 
             ' Only the visible range is re-highlighted, so long files stay responsive.
-            styIDE.HighlightingRangeType = HighlightingRangeType.VisibleRange
+            tb.HighlightingRangeType = HighlightingRangeType.VisibleRange
 
             ' The document map always follows the most recently created tab.
             DocumentMap1.Target = tb
             DocumentMap1.ForeColor = Color.FromArgb(255, 51, 153, 255)
 
-            IntelliSense.Menu.InitializeAutocompleteMenu(styIDE, IntSenseIMGList)
+            IntelliSense.Menu.InitializeAutocompleteMenu(tb, IntSenseIMGList)
         Catch ex As Exception
             ' Retry calls CreateTab again with the same path and builds a new editor each time.
             ' This repeats until the load succeeds or Cancel is chosen.

@@ -206,23 +206,23 @@ Partial Public Class StarlyCodeIDE
     ''' UpdateInterface_Tick keeps the " *" mark, the status bar and the task and error lists in
     ''' step with the text; a change only makes the hover note out of date.
     ''' </summary>
-    Private Sub StyIDE_TextChanged(sender As Object, e As EventArgs)
+    Private Sub Editor_TextChanged(sender As Object, e As EventArgs)
         ToolTip1.Hide(CType(sender, StarlyIDEtools))
     End Sub
 
     ''' <summary>
     ''' Raised a second after the caret last moved, so auto-save waits for a pause in typing.
     ''' </summary>
-    Private Sub StyIDE_SelectionChangedDelayed(sender As Object, e As EventArgs)
+    Private Sub Editor_SelectionChangedDelayed(sender As Object, e As EventArgs)
         Dim tb As StarlyIDEtools = CType(sender, StarlyIDEtools)
         If Settings.SaveAuto AndAlso tb.IsChanged Then SaveElement(CType(tb.Parent, MTabStripItem))
     End Sub
 
-    Private Sub StyIDE_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub Editor_KeyDown(sender As Object, e As KeyEventArgs)
         ToolTip1.Hide(CType(sender, StarlyIDEtools))
     End Sub
 
-    Private Sub StyIDE_MouseMove(sender As Object, e As MouseEventArgs)
+    Private Sub Editor_MouseMove(sender As Object, e As MouseEventArgs)
         ToolTip1.Hide(CType(sender, StarlyIDEtools))
     End Sub
 
@@ -230,7 +230,7 @@ Partial Public Class StarlyCodeIDE
     ''' The mouse rests on the editor: the error list's entries for the line under it show as a
     ''' note. Lines without errors show nothing.
     ''' </summary>
-    Private Sub StyIDE_ToolTipNeeded(sender As Object, e As EventArgs)
+    Private Sub Editor_ToolTipNeeded(sender As Object, e As EventArgs)
         Dim tb As StarlyIDEtools = CType(sender, StarlyIDEtools)
         Dim point As Point = tb.PointToClient(MousePosition)
         Dim line As String = (tb.GetLineFromCharIndex(tb.GetCharIndexFromPosition(point)) + 1).ToString()
@@ -241,7 +241,7 @@ Partial Public Class StarlyCodeIDE
     ''' <summary>
     ''' Toolbox items are dragged as their ListViewItem (ToolboxListView_MouseDown).
     ''' </summary>
-    Private Sub StyIDE_DragEnter(sender As Object, e As DragEventArgs)
+    Private Sub Editor_DragEnter(sender As Object, e As DragEventArgs)
         e.Effect = If(e.Data.GetDataPresent(GetType(ListViewItem)), DragDropEffects.Copy, DragDropEffects.None)
     End Sub
 
@@ -249,7 +249,7 @@ Partial Public Class StarlyCodeIDE
     ''' Writes the dropped toolbox item's code after the selection, as a right double-click on
     ''' the item does.
     ''' </summary>
-    Private Sub StyIDE_DragDrop(sender As Object, e As DragEventArgs)
+    Private Sub Editor_DragDrop(sender As Object, e As DragEventArgs)
         Dim tb As StarlyIDEtools = CType(sender, StarlyIDEtools)
         Dim item As ListViewItem = CType(e.Data.GetData(GetType(ListViewItem)), ListViewItem)
         If tb.Language <> Language.None Then tb.SelectedText &= ToolboxItems.GetCodeFromTag(item.Tag.ToString())
