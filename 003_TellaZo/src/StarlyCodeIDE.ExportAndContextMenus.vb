@@ -83,11 +83,11 @@ Partial Public Class StarlyCodeIDE
                 Dim folderRegex As New Regex("(folder:)\['{1}.+?'\]")
 
                 For Each folderMatch As Match In folderRegex.Matches(fileContent)
-                    Dim folderPathInTheSolutionns As String = folderMatch.Value.Replace("folder:['", String.Empty).Replace("']", String.Empty)
+                    Dim folderPathInTheSolution As String = folderMatch.Value.Replace("folder:['", String.Empty).Replace("']", String.Empty)
 
                     Try
 
-                        Dim folderFullPath As String = Path.Combine(PathToExport, folderPathInTheSolutionns)
+                        Dim folderFullPath As String = Path.Combine(PathToExport, folderPathInTheSolution)
 
                         ' Entries that resolve outside PathToExport, such as "..\x" or a rooted
                         ' path, are skipped without a log line. Path.Combine returns a rooted
@@ -324,13 +324,13 @@ Partial Public Class StarlyCodeIDE
 
             ' The root node has no parent, so rename and delete are disabled for it.
             If node.Parent IsNot Nothing Then
-                ContextExplorerItemsToShow2(True)
+                ContextExplorerRenameDeleteToShow(True)
             Else
-                ContextExplorerItemsToShow2(False)
+                ContextExplorerRenameDeleteToShow(False)
             End If
         Catch
             ContextExplorerItemsToShow(False)
-            ContextExplorerItemsToShow2(False)
+            ContextExplorerRenameDeleteToShow(False)
         End Try
     End Sub
 
@@ -351,7 +351,7 @@ Partial Public Class StarlyCodeIDE
         CopyWebPathCtxExplorer.Enabled = show
     End Sub
 
-    Private Sub ContextExplorerItemsToShow2(ByVal show As Boolean)
+    Private Sub ContextExplorerRenameDeleteToShow(ByVal show As Boolean)
         If Not isDoingImportantStuff Then
             RenameCtxExplorer.Enabled = show
             DeleteCtxExplorer.Enabled = show
@@ -430,18 +430,18 @@ Partial Public Class StarlyCodeIDE
     ''' The loop only checks the disk, not the tree. The first candidate always carries a number:
     ''' "New Folder" with 1 gives "New Folder1", or "New Folder2" if that folder already exists.
     ''' </summary>
-    Private Function CheckFolder(ByVal FolderName As String, ByVal FolderDir As String, ByVal nFolder As Integer) As String
-        Dim nfolderGEt As Integer = nFolder
+    Private Function CheckFolder(ByVal FolderName As String, ByVal FolderDir As String, ByVal startNumber As Integer) As String
+        Dim suffix As Integer = startNumber
 
-        Dim folderNameReturn As String = FolderName & nfolderGEt.ToString
+        Dim folderNameReturn As String = FolderName & suffix.ToString
 
         While True
-            folderNameReturn = FolderName & nfolderGEt.ToString
+            folderNameReturn = FolderName & suffix.ToString
             If Not Directory.Exists(Path.Combine(FolderDir, folderNameReturn)) Then
-                folderNameReturn = FolderName & nfolderGEt.ToString
+                folderNameReturn = FolderName & suffix.ToString
                 Exit While
             End If
-            nfolderGEt = nfolderGEt + 1
+            suffix = suffix + 1
         End While
 
         Return folderNameReturn
