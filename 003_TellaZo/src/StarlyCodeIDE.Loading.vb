@@ -10,25 +10,25 @@ Partial Public Class StarlyCodeIDE
         Try
             ' The loop runs over a copy of TabControl1.Items, so tabs added or removed while
             ' colours are being set do not change which tabs get themed.
-            Dim lista As New List(Of MTabStripItem)
+            Dim tabs As New List(Of MTabStripItem)
             For Each tabstripitem As MTabStripItem In TabControl1.Items
-                lista.Add(tabstripitem)
+                tabs.Add(tabstripitem)
             Next
-            For Each tab As MTabStripItem In lista
+            For Each tab As MTabStripItem In tabs
                 ' TryCast yields Nothing when the first control is not a StarlyIDEtools, and an
                 ' empty Controls collection throws; either way the Catch below ends the loop, so
                 ' the remaining tabs keep their old colours.
-                Dim ideedor As StarlyIDEtoolsNS.StarlyIDEtools = TryCast(tab.Controls(0), StarlyIDEtoolsNS.StarlyIDEtools)
+                Dim editor As StarlyIDEtoolsNS.StarlyIDEtools = TryCast(tab.Controls(0), StarlyIDEtoolsNS.StarlyIDEtools)
                 ' Each colour is looked up by key and the current DarkTheme flag, so this method
                 ' has to run again after the theme setting changes.
-                ideedor.BackColor = Widgets.CustomColors.getIDEColor(SettingsManager.Settings.DarkTheme, "ide_backColor")
-                ideedor.ForeColor = Widgets.CustomColors.getIDEColor(SettingsManager.Settings.DarkTheme, "ide_foreColor")
-                ideedor.ChangedLineColor = Widgets.CustomColors.getIDEColor(SettingsManager.Settings.DarkTheme, "ide_edited_line_color")
-                ideedor.CurrentLineColor = Widgets.CustomColors.getIDEColor(SettingsManager.Settings.DarkTheme, "ide_current_line_color")
-                ideedor.IndentBackColor = Widgets.CustomColors.getIDEColor(SettingsManager.Settings.DarkTheme, "ide_indentBackColor")
-                ideedor.LineNumberColor = Widgets.CustomColors.getIDEColor(SettingsManager.Settings.DarkTheme, "ide_line_number_color")
-                ideedor.SelectionColor = Widgets.CustomColors.getIDEColor(SettingsManager.Settings.DarkTheme, "ide_selectionColor")
-                ideedor.ServiceLinesColor = Widgets.CustomColors.getIDEColor(SettingsManager.Settings.DarkTheme, "ide_service_line_color")
+                editor.BackColor = Widgets.CustomColors.getIDEColor(SettingsManager.Settings.DarkTheme, "ide_backColor")
+                editor.ForeColor = Widgets.CustomColors.getIDEColor(SettingsManager.Settings.DarkTheme, "ide_foreColor")
+                editor.ChangedLineColor = Widgets.CustomColors.getIDEColor(SettingsManager.Settings.DarkTheme, "ide_edited_line_color")
+                editor.CurrentLineColor = Widgets.CustomColors.getIDEColor(SettingsManager.Settings.DarkTheme, "ide_current_line_color")
+                editor.IndentBackColor = Widgets.CustomColors.getIDEColor(SettingsManager.Settings.DarkTheme, "ide_indentBackColor")
+                editor.LineNumberColor = Widgets.CustomColors.getIDEColor(SettingsManager.Settings.DarkTheme, "ide_line_number_color")
+                editor.SelectionColor = Widgets.CustomColors.getIDEColor(SettingsManager.Settings.DarkTheme, "ide_selectionColor")
+                editor.ServiceLinesColor = Widgets.CustomColors.getIDEColor(SettingsManager.Settings.DarkTheme, "ide_service_line_color")
             Next
         Catch ex As Exception
             Console.WriteLine(ex.Message)
@@ -302,20 +302,20 @@ Partial Public Class StarlyCodeIDE
 
     Public Sub CreateToolboxItems(ByVal [text] As String, ByVal [key] As String, ByVal [group] As String)
         Dim mylistviewitem As New ListViewItem()
-        Dim __backColor As Color
-        Dim __foreColor As Color
+        Dim itemBackColor As Color
+        Dim itemForeColor As Color
         ' Items are coloured one by one, so this choice must match UpdateListViewColors, which
         ' recolours them after a theme change.
         If (SettingsManager.Settings.DarkTheme = True) Then
-            __backColor = Widgets.CustomColors._dark_colorBackground2
-            __foreColor = Widgets.CustomColors._dark_colorText
+            itemBackColor = Widgets.CustomColors._dark_colorBackground2
+            itemForeColor = Widgets.CustomColors._dark_colorText
         Else
-            __backColor = Widgets.CustomColors._light_colorBackground2
-            __foreColor = Widgets.CustomColors._light_colorText
+            itemBackColor = Widgets.CustomColors._light_colorBackground2
+            itemForeColor = Widgets.CustomColors._light_colorText
         End If
 
-        mylistviewitem.BackColor = __backColor
-        mylistviewitem.ForeColor = __foreColor
+        mylistviewitem.BackColor = itemBackColor
+        mylistviewitem.ForeColor = itemForeColor
         ' If no group has this key, the lookup returns Nothing and the item is not placed in any
         ' of the three groups.
         mylistviewitem.Group = Me.ToolboxListView.Groups(group)
@@ -328,19 +328,19 @@ Partial Public Class StarlyCodeIDE
     End Sub
 
     Public Sub UpdateListViewColors()
-        Dim __backColor As Color
-        Dim __foreColor As Color
+        Dim itemBackColor As Color
+        Dim itemForeColor As Color
         If (SettingsManager.Settings.DarkTheme = True) Then
-            __backColor = Widgets.CustomColors._dark_colorBackground2
-            __foreColor = Widgets.CustomColors._dark_colorText
+            itemBackColor = Widgets.CustomColors._dark_colorBackground2
+            itemForeColor = Widgets.CustomColors._dark_colorText
         Else
-            __backColor = Widgets.CustomColors._light_colorBackground2
-            __foreColor = Widgets.CustomColors._light_colorText
+            itemBackColor = Widgets.CustomColors._light_colorBackground2
+            itemForeColor = Widgets.CustomColors._light_colorText
         End If
         ' Existing items do not pick up the theme on their own and have to be recoloured here.
         For Each item As ListViewItem In Me.ToolboxListView.Items
-            item.BackColor = __backColor
-            item.ForeColor = __foreColor
+            item.BackColor = itemBackColor
+            item.ForeColor = itemForeColor
         Next
     End Sub
 
@@ -375,12 +375,12 @@ Partial Public Class StarlyCodeIDE
         Next
 
         ' apro le risorse aggiungendole all'explorer e ai tabs
-        For Each Resx In FilesAdded
+        For Each tabPath In FilesAdded
             Try
-                If Not Resx = String.Empty Then
-                    ' Path.Combine ignores the project directory when Resx is already a rooted
+                If Not tabPath = String.Empty Then
+                    ' Path.Combine ignores the project directory when tabPath is already a rooted
                     ' path, so absolute entries open as written.
-                    Dim fullpath = Path.Combine(ProjectPaths.Paths.Directory, Resx)
+                    Dim fullpath = Path.Combine(ProjectPaths.Paths.Directory, tabPath)
                     If File.Exists(fullpath) Then
                         ' A file listed twice in the solution opens only once.
                         If Not IsTabAlreadyOpened(fullpath) Then
@@ -403,16 +403,16 @@ Partial Public Class StarlyCodeIDE
                     End If
                 End If
             Catch ex As Exception
-                Manager.Project.Services.DeleteOpenedTabReferenceFromSolution(Resx, True)
+                Manager.Project.Services.DeleteOpenedTabReferenceFromSolution(tabPath, True)
             End Try
         Next
 
         ' definisco la notifica
-        Dim notify_service_path_deleted As String = My.Resources.AppResources.notice_project_loaded_successfully.Replace("%solution_name%", ProjectPaths.Paths.FileName)
-        CreateNotify(1000, My.Resources.AppResources.app_name, notify_service_path_deleted, ToolTipIcon.None)
+        Dim projectLoadedNotice As String = My.Resources.AppResources.notice_project_loaded_successfully.Replace("%solution_name%", ProjectPaths.Paths.FileName)
+        CreateNotify(1000, My.Resources.AppResources.app_name, projectLoadedNotice, ToolTipIcon.None)
 
         ' definisco la scritta nella barra in basso
-        Me.StatusBtStrip1.Text = notify_service_path_deleted
+        Me.StatusBtStrip1.Text = projectLoadedNotice
 
         ExplorerTreeView.ExpandAll()
 
