@@ -107,7 +107,7 @@ Partial Public Class StarlyCodeIDE
                 ProjectPaths.Paths.SetPath(projectDir, False)
 
                 If ProjectPaths.isProjectOk Then
-                    SettingsManager.Settings.UpdateRecentProjects(Path.Combine(ProjectPaths.Paths.FullPath, ProjectPaths.Paths.SolutionName & ".scsln").ToString)
+                    SettingsManager.Settings.UpdateRecentProjects(Path.Combine(ProjectPaths.Paths.FullPath, ProjectPaths.Paths.SolutionName & ".scsln"))
                     LoadResources(projectDir)
                     SetTitle(ProjectPaths.Paths.FileName & " - " & "NorviVex Studio")
                     SetEditorLang()
@@ -143,14 +143,13 @@ Partial Public Class StarlyCodeIDE
             ' Blank entries are skipped and do not count toward the limit of 10.
             If Not String.IsNullOrWhiteSpace(recentPath) Then
                 count += 1
-                Dim rPath = recentPath
-                Dim rName = Path.GetFileName(rPath).Replace(".scsln", String.Empty)
+                Dim rName = Path.GetFileName(recentPath).Replace(".scsln", String.Empty)
 
                 Dim item = RecentProjectsMenu1.DropDownItems.Add(recentPath)
                 item.BackColor = PrivoTix.Widgets.CustomColors.getIDEColor(SettingsManager.Settings.DarkTheme, "menu_strip_item_backColor")
                 item.ForeColor = PrivoTix.Widgets.CustomColors.getIDEColor(SettingsManager.Settings.DarkTheme, "menu_strip_item_foreColor")
                 ' The Tag holds the path that openRecentProject_Click reads back.
-                item.Tag = rPath
+                item.Tag = recentPath
                 ' Count is read after the item is added, so the prefix numbers from 1. The third
                 ' entry for Site.scsln reads "3 Site (<full path>)".
                 item.Text = RecentProjectsMenu1.DropDownItems.Count.ToString & " " & rName & " " & "(" & recentPath & ")"
@@ -187,7 +186,7 @@ Partial Public Class StarlyCodeIDE
             ProjectPaths.Paths.SetPath(projectDir, False)
 
             If ProjectPaths.isProjectOk Then
-                SettingsManager.Settings.UpdateRecentProjects(Path.Combine(ProjectPaths.Paths.FullPath, ProjectPaths.Paths.SolutionName & ".scsln").ToString)
+                SettingsManager.Settings.UpdateRecentProjects(Path.Combine(ProjectPaths.Paths.FullPath, ProjectPaths.Paths.SolutionName & ".scsln"))
                 LoadResources(projectDir)
                 SetTitle(ProjectPaths.Paths.FileName & " - " & "NorviVex Studio")
                 SetEditorLang()
@@ -400,8 +399,7 @@ Partial Public Class StarlyCodeIDE
 
         ' Checked is read as the state after the click. The index picks the panel in the side
         ' menu: 0 for the explorer, 1 for the toolbox.
-        Dim condition = ViewExplorerMenu1.Checked
-        Select Case condition
+        Select Case ViewExplorerMenu1.Checked
             Case True
                 ShowPnlLongMenu(0)
             Case False
@@ -412,8 +410,7 @@ Partial Public Class StarlyCodeIDE
 
     Private Sub ViewToolboxMenu1_Click(sender As Object, e As EventArgs) Handles ViewToolboxMenu1.Click
 
-        Dim condition = ViewToolboxMenu1.Checked
-        Select Case condition
+        Select Case ViewToolboxMenu1.Checked
             Case True
                 ShowPnlLongMenu(1)
             Case False
@@ -424,8 +421,7 @@ Partial Public Class StarlyCodeIDE
 
     Private Sub ViewActivitiesMenu1_Click(sender As Object, e As EventArgs) Handles ViewActivitiesMenu1.Click
 
-        Dim condition = ViewActivitiesMenu1.Checked
-        Select Case condition
+        Select Case ViewActivitiesMenu1.Checked
             Case True
                 ' Bottom view indexes are 0 for activities, 1 for logcat and 2 for the error list.
                 ' Hiding closes the whole bottom view, whichever panel is shown.
@@ -437,8 +433,7 @@ Partial Public Class StarlyCodeIDE
     End Sub
 
     Private Sub ViewLogcatMenu1_Click(sender As Object, e As EventArgs) Handles ViewLogcatMenu1.Click
-        Dim condition = ViewLogcatMenu1.Checked
-        Select Case condition
+        Select Case ViewLogcatMenu1.Checked
             Case True
                 ShowBottomView(1)
             Case False
@@ -448,8 +443,7 @@ Partial Public Class StarlyCodeIDE
     End Sub
 
     Private Sub ViewErrorListMenu1_Click(sender As Object, e As EventArgs) Handles ViewErrorListMenu1.Click
-        Dim condition = ViewErrorListMenu1.Checked
-        Select Case condition
+        Select Case ViewErrorListMenu1.Checked
             Case True
                 ShowBottomView(2)
             Case False
@@ -734,7 +728,7 @@ Partial Public Class StarlyCodeIDE
 
 #Region "Logica_addiconalmenostrip"
 
-    Private Sub LinguaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles LanguageMenu1.Click
+    Private Sub LanguageMenu1_Click(sender As Object, e As EventArgs) Handles LanguageMenu1.Click
 
     End Sub
 
