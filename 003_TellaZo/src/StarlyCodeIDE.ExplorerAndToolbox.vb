@@ -54,7 +54,7 @@ Partial Public Class StarlyCodeIDE
                                         End If
 
                                         Try
-                                            Dim LangCode As String = Services.SetLanguageCode(My.Application.Info.DirectoryPath, Ext, Path.GetFileName(NameWithExt), String.Concat(SettingsManager.Settings.UserName, " ", SettingsManager.Settings.UserSurname))
+                                            Dim LangCode As String = Services.SetLanguageCode(My.Application.Info.DirectoryPath, Ext, NameWithExt, String.Concat(SettingsManager.Settings.UserName, " ", SettingsManager.Settings.UserSurname))
                                             Dim sw As StreamWriter = File.CreateText(SelectedFullPath)
                                             sw.Write(LangCode)
                                             sw.Close()
@@ -72,11 +72,11 @@ Partial Public Class StarlyCodeIDE
                                                 SetEditorLang()
                                             Else
                                                 'ALREADY OPENED
-                                                Dim selectTIndex As Integer = FindTabIndex(SelectedFullPath)
+                                                Dim openTabIndex As Integer = FindTabIndex(SelectedFullPath)
                                                 ' The tab that is already open is selected and
                                                 ' passed to SaveElement. Its text is not replaced
                                                 ' with the template just written to disk.
-                                                TabControl1.SelectedItem = TabControl1.Items(selectTIndex)
+                                                TabControl1.SelectedItem = TabControl1.Items(openTabIndex)
                                                 SaveElement(TabControl1.SelectedItem)
                                                 CurrentTB.ClearUndo()
                                             End If
@@ -102,8 +102,8 @@ Partial Public Class StarlyCodeIDE
                                         CurrentTB.ClearUndo()
                                         SetEditorLang()
                                     Else
-                                        Dim selectTIndex As Integer = FindTabIndex(SelectedFullPath)
-                                        TabControl1.SelectedItem = TabControl1.Items(selectTIndex)
+                                        Dim openTabIndex As Integer = FindTabIndex(SelectedFullPath)
+                                        TabControl1.SelectedItem = TabControl1.Items(openTabIndex)
                                     End If
                                 End If
                             ' ShowDialog blocks this handler until the viewer closes.
@@ -145,8 +145,8 @@ Partial Public Class StarlyCodeIDE
                     CurrentTB.ClearUndo()
                     SetEditorLang()
                 Else
-                    Dim selectTIndex As Integer = FindTabIndex(SelectedFullPath)
-                    TabControl1.SelectedItem = TabControl1.Items(selectTIndex)
+                    Dim openTabIndex As Integer = FindTabIndex(SelectedFullPath)
+                    TabControl1.SelectedItem = TabControl1.Items(openTabIndex)
                 End If
             End If
 
@@ -287,13 +287,13 @@ Partial Public Class StarlyCodeIDE
             'rename FOLDER in FOLDER: close all tabs and reopen (FASTER)
 
             'VAR mode
-            Dim tabsToBeClosedList = New List(Of String)
+            Dim tabsToBeClosedList As List(Of String)
             ' The lookup uses the old folder path. Matching tabs are only closed here, not
             ' reopened.
             tabsToBeClosedList = TabsOpenedBySpecificFolderPath(resPath)
-            For Each tabStrip In tabsToBeClosedList
-                Dim TPath As String = GetTreePath(tabStrip).Replace(treePath, newTreePath)
-                CloseTab(tabStrip, TPath)
+            For Each tabPath In tabsToBeClosedList
+                Dim tabTreePath As String = GetTreePath(tabPath).Replace(treePath, newTreePath)
+                CloseTab(tabPath, tabTreePath)
             Next
 
 
