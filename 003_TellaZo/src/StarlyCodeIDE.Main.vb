@@ -166,12 +166,12 @@ Partial Public Class StarlyCodeIDE
             ListActivities.Items.Clear()
 
             For i As Integer = 0 To Project.Services.ActivitiesList.Count - 1
-                Dim ditem As New ListViewItem(Project.Services.SetActivityItem(Project.Services.ActivitiesList(i).Value, CurrentTB.Language), 0)
+                Dim activityItem As New ListViewItem(Project.Services.SetActivityItem(Project.Services.ActivitiesList(i).Value, CurrentTB.Language), 0)
                 ' The hidden sub-item stores the index into ActivitiesList, so a row can be mapped
                 ' back to its activity.
-                ditem.SubItems.Add(i.ToString())
+                activityItem.SubItems.Add(i.ToString())
 
-                ListActivities.Items.Add(ditem)
+                ListActivities.Items.Add(activityItem)
             Next
         Catch ex As Exception
             Console.WriteLine(ex.Message)
