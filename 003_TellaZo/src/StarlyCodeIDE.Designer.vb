@@ -1,9 +1,6 @@
-Imports System.Windows.Forms.ListView
-Imports PrivoTix.StarlyToolbox
 Imports MultiTabStrip
 Imports System.Windows.Forms
 Imports StarlyCode_tools
-Imports StarLib.stdlib
 
 Partial Class StarlyCodeIDE
     Inherits Form
