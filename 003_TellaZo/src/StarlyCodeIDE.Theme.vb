@@ -1,6 +1,5 @@
 Imports MultiTabStrip
 Imports StarlyCode_tools.StarlyProColorTable
-Imports StarLib.Formatting
 Imports PrivoTix
 Imports SettingsManager
 Imports StarlyIDEtoolsNS
