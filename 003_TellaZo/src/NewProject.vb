@@ -113,7 +113,6 @@ Public Class NewProject
         Do
             tmpName = ProjectName & counter.ToString
             If Not Directory.Exists(Path.Combine(ProjectDir, tmpName)) Then
-                tmpName = ProjectName & counter.ToString
                 Exit Do
             Else
                 counter = counter + 1

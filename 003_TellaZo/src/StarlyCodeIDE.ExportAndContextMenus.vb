@@ -438,7 +438,6 @@ Partial Public Class StarlyCodeIDE
         While True
             folderNameReturn = FolderName & suffix.ToString
             If Not Directory.Exists(Path.Combine(FolderDir, folderNameReturn)) Then
-                folderNameReturn = FolderName & suffix.ToString
                 Exit While
             End If
             suffix = suffix + 1

@@ -62,7 +62,6 @@ Partial Public Class StarlyCodeIDE
         While True
             fname = FileName & suffix.ToString & FileExt
             If Not File.Exists(Path.Combine(FileDir, fname)) Then
-                fname = FileName & suffix.ToString & FileExt
                 Exit While
             Else
                 suffix += 1
